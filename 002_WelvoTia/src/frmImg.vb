@@ -1,0 +1,30 @@
+Public Class frmImg
+
+    Private Sub grdImg_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdImg.CellContentClick
+        Dim img As Image = CType(MI_Brush.CreateImg(CShort(e.ColumnIndex), CShort(e.RowIndex)), Image)
+        ' Saves the picked cell as column digit then row digit, so column 3, row 5 gives "35".
+        frmMakeBrush.grdColor.Item(12, frmMakeBrush.RowID).Value = (e.ColumnIndex & e.RowIndex).ToString
+        frmMakeBrush.grdColor.Item(2, frmMakeBrush.RowID).Value = img
+        Application.DoEvents()
+        Me.Hide()
+    End Sub
+    Private Sub grdImg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdImg.KeyPress
+        ' Character 27 is Escape.
+        If e.KeyChar = Chr(27) Then
+            Me.Hide()
+        End If
+    End Sub
+    Private Sub frmImg_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        grdImg.ClearSelection()
+        Dim clm As Short
+        Dim row As Short
+        Dim lng As String
+
+        lng = frmMakeBrush.grdColor.Item(12, frmMakeBrush.RowID).Value
+        ' Reads that text back one character each: first is the column, second the row.
+        clm = CShort(lng.Substring(0, 1))
+        row = CShort(lng.Substring(1, 1))
+
+        grdImg.Item(clm, row).Selected = True
+    End Sub
+End Class
