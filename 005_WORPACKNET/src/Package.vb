@@ -652,6 +652,13 @@ ERR_CreateLayerArray:
     End Function
 
     '''<summary>
+    '''The number written in sNumber, as a positive whole number
+    '''</summary>
+    Private Function Positive(ByVal sNumber As String) As Integer
+        Return Abs(CInt(sNumber))
+    End Function
+
+    '''<summary>
     '''Получение свойств изображения
     '''</summary>
     '''<param name="sRaster">Путь изображения</param>
@@ -968,7 +975,7 @@ ERR_PackingWOR:
     Public Sub WriteLOG(ByVal StartupPath As String)
         ' Appends to wor_pack.txt in the system's default ANSI code page. WOR_LOG_TEXT is not
         ' cleared here, so a second call writes the same text again.
-        Using sw As StreamWriter = New StreamWriter(StartupPath & "\" & "wor_pack.txt", True, Text.Encoding.Default)
+        Using sw As StreamWriter = New StreamWriter(StartupPath & "\" & "wor_pack.txt", True, System.Text.Encoding.Default)
             sw.Write(My.Application.WOR_LOG_TEXT)
             sw.Close()
         End Using

@@ -1,0 +1,24 @@
+Imports Xunit
+
+Public Class IxroVanTests
+    Private Function Grid() As DataGridView
+        Dim g As New DataGridView With {.AllowUserToAddRows = False}
+        g.Columns.Add("c1", "Назва")
+        g.Columns.Add("c2", "Код")
+        g.Rows.Add("Київ", "")
+        g.Rows.Add("Львів", "2")
+        Return g
+    End Function
+
+    <Fact>
+    Public Sub HTMLExport_WritesStyledTableInCodePage1251()
+        Dim sFile As String = IO.Path.GetTempFileName()
+        Call New IxroVan.IxroVan().HTMLExport(sFile, "Title", "Cities", Grid())
+        Dim sHTML As String = IO.File.ReadAllText(sFile, Text.Encoding.GetEncoding(1251))
+        Assert.Contains("<title>Title</title><style>td{border", sHTML)
+        Assert.Contains("div{font-size: 8pt; color: #666666}</style>", sHTML)
+        Assert.Contains("<h2 align=center>Cities</h2>", sHTML)
+        Assert.Contains("<tr><td><strong>Назва</strong></td><td><strong>Код</strong></td></tr>", sHTML)
+        Assert.Contains("<tr><td>Київ</td><td>&nbsp;</td></tr><tr><td>Львів</td><td>2</td></tr>", sHTML)
+    End Sub
+End Class
