@@ -21,4 +21,35 @@ Public Class IxroVanTests
         Assert.Contains("<tr><td><strong>Назва</strong></td><td><strong>Код</strong></td></tr>", sHTML)
         Assert.Contains("<tr><td>Київ</td><td>&nbsp;</td></tr><tr><td>Львів</td><td>2</td></tr>", sHTML)
     End Sub
+
+    <Fact>
+    Public Sub XLSExport_WritesHeaderAndRowsBelowABlankFirstRow_ReplacingAnOldFile()
+        Dim sFile As String = IO.Path.Combine(NewFolder(), "cities.xls")
+        IO.File.WriteAllText(sFile, "old")
+        Call New IxroVan.IxroVan().XLSExport(sFile, "Sheet", "Cities", Grid())
+        Assert.Equal({vbTab, "Назва" & vbTab & "Код", "Київ" & vbTab, "Львів" & vbTab & "2"}, IO.File.ReadAllLines(sFile))
+    End Sub
+
+    <Fact>
+    Public Sub XLSExport_OfAGridWithoutRows_WritesOnlyTheHeader()
+        Dim sFile As String = IO.Path.Combine(NewFolder(), "empty.xls")
+        Dim g As DataGridView = Grid()
+        g.Rows.Clear()
+        Call New IxroVan.IxroVan().XLSExport(sFile, "Sheet", "Cities", g)
+        Assert.Equal({"Назва" & vbTab & "Код"}, IO.File.ReadAllLines(sFile))
+    End Sub
+
+    <Fact>
+    Public Sub RunProcess_WithoutTheShell_ShowsTheNotFoundMessage()
+        Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", "/nonexistent")
+        Try
+            Using boxes As New ModalAnswers
+                Call New IxroVan.IxroVan().RunProcess(NewFolder())
+                Assert.Single(boxes.Shown)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", sPath)
+        End Try
+    End Sub
 End Class
