@@ -181,14 +181,17 @@ P:
         Exit Sub
 ' A value that cannot convert, such as text or a number past the Short range (above 32767), lands
 ' here. All six colour cells of the row are set to 0, then the sub resumes after the failing
-' statement.
+' statement. Mono raises CellValueChanged again even for an unchanged value, so bOpen keeps these
+' writes from coming back into this handler.
 P:
+        bOpen = True
         grdColor.Item(3, e.RowIndex).Value = 0
         grdColor.Item(4, e.RowIndex).Value = 0
         grdColor.Item(5, e.RowIndex).Value = 0
         grdColor.Item(7, e.RowIndex).Value = 0
         grdColor.Item(8, e.RowIndex).Value = 0
         grdColor.Item(9, e.RowIndex).Value = 0
+        bOpen = False
         Resume Next
     End Sub
 
