@@ -117,7 +117,7 @@ Public Class MapInfoApplication
 
     Private Sub OpenTable(ByVal sPath As String, ByVal sAlias As String)
         If Path.GetExtension(sPath) = "" Then sPath &= ".tab"
-        Tables(sAlias) = MITable.Read(sAlias, sPath)
+        Tables(sAlias) = MITable.Read(sAlias, MITable.OnDisk(sPath))
     End Sub
 
     Private Sub MapFrom(ByVal sLayers As String)
@@ -554,6 +554,12 @@ Friend Class MITable
     ''' <summary>Created or changed in this session: a commit writes it from the model.</summary>
     Public Changed As Boolean
 
+    ''' <summary>The file as it is named on disk: MapInfo matches file names without regard to case.</summary>
+    Public Shared Function OnDisk(ByVal sPath As String) As String
+        If File.Exists(sPath) OrElse Not Directory.Exists(Path.GetDirectoryName(sPath)) Then Return sPath
+        Return If(Directory.GetFiles(Path.GetDirectoryName(sPath)).FirstOrDefault(Function(f) String.Equals(Path.GetFileName(f), Path.GetFileName(sPath), StringComparison.OrdinalIgnoreCase)), sPath)
+    End Function
+
     Public Function ColumnIndex(ByVal sName As String) As Integer
         Dim i As Integer = Columns.FindIndex(Function(c) String.Equals(c.Name, sName.Trim, StringComparison.OrdinalIgnoreCase))
         If i < 0 Then Throw MapInfoApplication.Fail("No column " & sName & " in " & [Alias])
@@ -575,9 +581,9 @@ Friend Class MITable
                 If m.Success Then t.Columns.Add(MIColumn.Parse(m.Groups(1).Value, m.Groups(2).Value)) : nFields -= 1
             End If
         Next
-        Dim sDat As String = Path.ChangeExtension(sTabPath, ".dat")
+        Dim sDat As String = OnDisk(Path.ChangeExtension(sTabPath, ".dat"))
         If t.Type = 1 AndAlso File.Exists(sDat) Then t.ReadDat(sDat)
-        Dim sMap As String = Path.ChangeExtension(sTabPath, ".map")
+        Dim sMap As String = OnDisk(Path.ChangeExtension(sTabPath, ".map"))
         If File.Exists(sMap) Then
             Dim objects() As String = File.ReadAllLines(sMap, Enc)
             For i As Integer = 0 To t.Rows.Count - 1

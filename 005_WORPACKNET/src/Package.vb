@@ -833,7 +833,7 @@ ERR_CreateLayerArray:
                     Else
                         'NOT CREATING MAP STRUCTURE
                         CommitTable(c1, My.Application.WOR_OUTPUT_DIR & "\" & c1)
-                        ChangeTableStructure(c1, My.Application.WOR_OUTPUT_DIR)
+                        ChangeTableStructure(c1, My.Application.WOR_OUTPUT_DIR & "\" & c1)
                         WOR_PACK_NET.status.ShowStatus(My.Settings("STATUS_COMMIT_TABLE_" & My.Application.UIL).ToString & c1 & My.Settings("STATUS_COMMIT_TO_" & My.Application.UIL).ToString & My.Application.WOR_OUTPUT_DIR & "\" & c1 & ".tab", True, c)
                         My.Application.WOR_LOG_TEXT = My.Application.WOR_LOG_TEXT & vbCrLf & _
                                                       Format(Now, "G") & " - " & "CommitTable: " & c1 & ".tab"
@@ -847,7 +847,7 @@ ERR_CreateLayerArray:
                             FileSystem.CreateDirectory((My.Application.WOR_OUTPUT_DIR & "\UNMAPPED"))
                         End If
                         CommitTable(c1, My.Application.WOR_OUTPUT_DIR & "\UNMAPPED\" & c1)
-                        ChangeTableStructure(c1, My.Application.WOR_OUTPUT_DIR & "\UNMAPPED")
+                        ChangeTableStructure(c1, My.Application.WOR_OUTPUT_DIR & "\UNMAPPED\" & c1)
                         WOR_PACK_NET.status.ShowStatus(My.Settings("STATUS_COMMIT_TABLE_" & My.Application.UIL).ToString & c1 & My.Settings("STATUS_COMMIT_TO_" & My.Application.UIL).ToString & My.Application.WOR_OUTPUT_DIR & "\UNMAPPED\" & c1 & ".tab", True, c)
                         My.Application.WOR_LOG_TEXT = My.Application.WOR_LOG_TEXT & vbCrLf & _
                                                       Format(Now, "G") & " - " & "CommitTable /Unmapped/: " & c1 & ".tab"

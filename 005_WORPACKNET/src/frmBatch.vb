@@ -243,7 +243,7 @@ Public Class frmBatch
                 packager.CreateRaster(True)
             End If
             If psSettings.PENCopy Then
-                status.ShowStatus(My.MySettings.Default.Item(" STATUS_SAVE_PEN_" & My.Application.UIL).ToString, False, 0)
+                status.ShowStatus(My.MySettings.Default.Item("STATUS_SAVE_PEN_" & My.Application.UIL).ToString, False, 0)
                 ' SavePEN is given the support folder with a trailing backslash, so the folder is
                 ' created first.
                 If Not IO.Directory.Exists(My.Application.WOR_OUTPUT_DIR & "\support") Then

@@ -316,7 +316,7 @@ On Error GoTo ShowError
             optPack.ChangeTableStructure = chkStructure.Checked
             optPack.CreateTreeMap = chkTree.Checked
             optPack.RenameDirectory = chkRenameDir.Checked
-            optPack.CloseUnmapped = optPackUnmapped.Checked
+            optPack.CloseUnmapped = optCloseUnmapped.Checked
             optPack.FontCopy = chkFont.Checked
             optPack.PENCopy = chkPen.Checked
             optPack.OpenWOR = chkOpenWOR.Checked
