@@ -13,10 +13,13 @@ Public Class Workspace
         WriteTable(Dir, "CITIES", {"CITY Char (30)"}, {({"Київ"}), ({"Львів"}), ({"Одеса"})}, True)
         WriteTable(Dir, "NOTES", {"NOTE Char (40)"}, {({"unmapped"})})
         Photo = Path.Combine(Dir, "PHOTO.jpg")
-        Using bmp As New Bitmap(8, 6)
+        Using bmp As New Bitmap(64, 48)
+            For x As Integer = 0 To 63
+                bmp.SetPixel(x, x \ 2, Color.FromArgb(x * 4, 255 - x * 4, 90))
+            Next
             bmp.Save(Photo, Imaging.ImageFormat.Jpeg)
         End Using
-        WriteRaster(Dir, "PHOTO", "C:\old place\PHOTO.jpg")
+        WriteRaster(Dir, "PHOTO", "PHOTO.jpg")
         WriteRaster(Dir, "LOST", "lost.jpg")
         Wor = WriteWorkspace(Path.Combine(Dir, "city.wor"), "Open Table ""ROADS"" As ROADS Interactive", "Open Table ""CITIES"" As CITIES Interactive",
             "Open Table ""NOTES"" As NOTES Interactive", "Open Table ""PHOTO"" As PHOTO Interactive", "Open Table ""LOST"" As LOST Interactive",
@@ -25,13 +28,92 @@ Public Class Workspace
 End Class
 
 Public Class WORPACKNETTests
+    Private Const MapInfoKey As String = "HKEY_CLASSES_ROOT\MapInfo.Application\CLSID"
+    Private Const UserKey As String = "HKEY_CURRENT_USER\Software\WOR_PACK_NET"
     Private ReadOnly App As WOR_PACK_NET.My.MyApplication = WOR_PACK_NET.My.MyProject.Application
+    Private ReadOnly Forms As WOR_PACK_NET.My.MyProject.MyForms = WOR_PACK_NET.My.MyProject.Forms
 
     Public Sub New()
         NewLog()
         App.UIL = "UA"
         App.WOR_LOG_TEXT = ""
         App.WOR_FILE_TEXT = ""
+        App.WOR_INPUT_PATH = ""
+        Microsoft.Win32.Registry.SetValue(MapInfoKey, "", "{3D7B2F53-1A2C-4E4B-9E64-5A0B1F0C6D21}")
+    End Sub
+
+    ''' <summary>The main window as the program opens it.</summary>
+    Private Function OpenPacker() As frmWOR
+        Forms.frmWOR = Nothing
+        Forms.frmWOR.Show()
+        Return Forms.frmWOR
+    End Function
+
+    Private Sub Startup()
+        GetType(WOR_PACK_NET.My.MyApplication).GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App,
+            {App, New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))})
+    End Sub
+
+    <Fact>
+    Public Sub FirstStart_AsksTheLanguageAndStoresIt_LaterStartsUseIt()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
+        Try
+            Microsoft.Win32.Registry.SetValue(UserKey, "UILanguage", "")
+            Using dialogs As New ModalAnswers(Function(f)
+                                                  Dim lang As SelectLanguage = DirectCast(f, SelectLanguage)
+                                                  lang.cboLanguage.SelectedIndex = 1
+                                                  lang.OK_Button.PerformClick()
+                                                  Return DialogResult.OK
+                                              End Function)
+                Startup()
+                Assert.Single(dialogs.Shown)
+            End Using
+            Assert.Equal("EN", Microsoft.Win32.Registry.GetValue(UserKey, "UILanguage", ""))
+            App.UIL = ""
+            Using dialogs As New ModalAnswers
+                Startup()
+                Assert.Empty(dialogs.Shown)
+            End Using
+            Assert.Equal("EN", App.UIL)
+            Assert.Equal("Pack", New frmWOR().cmdPack.Text)
+        Finally
+            Threading.Thread.CurrentThread.CurrentUICulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MainWindow_OpensLaidOutInUkrainian_WithTheBatchAndStatusWindows()
+        Dim f As frmWOR = OpenPacker()
+        Assert.Equal("Упакувати", f.cmdPack.Text)
+        Assert.Equal(New Rectangle(3, 25, 690, 466), f.frStep0.Bounds)
+        Assert.True(f.ClientRectangle.Contains(f.cmdClose.Bounds))
+        Assert.True(New Rectangle(Point.Empty, f.GroupBox1.Size).Contains(f.PictureBox1.Bounds))
+        Assert.StartsWith("WOR_PACK_NET v2.4", f.Text)
+        Assert.Equal("Змінити мову ", f.tbtnChangeLanguage.ToolTipText)
+        Assert.Equal("Експортувати", f.cmnuExport.Text)
+        Dim nColumns As Integer
+        Using New ModalAnswers(Function(batch)
+                                   nColumns = DirectCast(batch, frmBatch).grid.ColumnCount
+                                   Return DialogResult.Cancel
+                               End Function)
+            f.tbtnBatch.PerformClick()
+        End Using
+        Assert.Equal(6, nColumns)
+        Forms.status.Show()
+        Forms.status.ShowStatus("Ініціалізація...", True, 150)
+        Assert.Equal(99, Forms.status.prBar.Value)
+        Assert.True(Forms.status.lblStatus.Width > 300)
+        Forms.status.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WithoutMapInfo_TheQuestionAppears_AndYesDisablesTheMapInfoGroups()
+        Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree("MapInfo.Application")
+        Using boxes As New ModalAnswers(DialogResult.Yes)
+            Dim f As frmWOR = OpenPacker()
+            Assert.StartsWith("Додаток MapInfo встановлений некоректно", boxes.Shown.Single)
+            Assert.False(f.GroupBox8.Enabled Or f.GroupBox9.Enabled Or f.GroupBox10.Enabled Or f.tbtnBatch.Enabled)
+        End Using
     End Sub
 
     ''' <summary>Sets the paths as the wizard does for an output folder and a name.</summary>
@@ -41,6 +123,75 @@ Public Class WORPACKNETTests
         App.WOR_OUTPUT_PATH = App.WOR_OUTPUT_DIR & "\city.WOR"
         Return App.WOR_OUTPUT_DIR
     End Function
+
+    Private Function Setting(ByVal sKey As String) As String
+        Return WOR_PACK_NET.My.MySettings.Default(sKey).ToString
+    End Function
+
+    <Fact>
+    Public Sub Wizard_AsksForEachEmptyField_AndBeforePackingIntoAFolderWithFiles()
+        Dim sLog As String = NewLog()
+        Dim w As New Workspace
+        Dim f As frmWOR = OpenPacker()
+        Using boxes As New ModalAnswers(DialogResult.No)
+            f.cmdPack.PerformClick()
+            f.txtWORPath.Text = w.Wor
+            f.cmdPack.PerformClick()
+            f.txtWorNew.Text = w.Dir
+            f.cmdPack.PerformClick()
+            f.txtName.Text = "city"
+            f.cmdPack.PerformClick()
+            Assert.Equal({Setting("MSG_CHOOSE_WOR_PATH_UA"), Setting("MSG_CHOOSE_NEWWOR_PATH_UA"), Setting("MSG_CHOOSE_WOR_NAME_UA"), Setting("MSG_FILES_EXISTS_UA")}, boxes.Shown)
+        End Using
+        Assert.True(f.frStep0.Visible)
+        Assert.Equal("", File.ReadAllText(sLog))
+    End Sub
+
+    <Fact>
+    Public Sub Wizard_PacksWithRenamedMapFolders_RastersPenAndUnmappedTables()
+        Dim w As New Workspace
+        Dim sOut As String = NewFolder()
+        Dim f As frmWOR = OpenPacker()
+        f.txtWORPath.Text = w.Wor
+        f.txtWorNew.Text = sOut
+        f.txtName.Text = "city"
+        f.chkRenameDir.Checked = True
+        f.chkFont.Checked = False
+        f.cmdPack.PerformClick()
+        ' The rename step lists the map folders; a double-click lists the layers of one.
+        Assert.True(f.frRenameDir.Visible)
+        Assert.Equal({"Roads_map", "CITIES_LOST_Map"}, f.grdDir.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+        Dim layers As String() = Nothing
+        Using New ModalAnswers(Function(list)
+                                   layers = DirectCast(list, frmLayersList).lstLayers.Items.Cast(Of String).ToArray
+                                   Return DialogResult.OK
+                               End Function)
+            f.GetType.GetMethod("grdDir_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.grdDir, New DataGridViewCellEventArgs(0, 0)})
+        End Using
+        Assert.Equal({"ROADS", "PHOTO"}, layers)
+        f.grdDir.Item(1, 0).Value = "Дороги"
+        f.grdDir.Item(1, 1).Value = ""
+        Using boxes As New ModalAnswers(DialogResult.No)
+            f.cmdPack.PerformClick()
+            Assert.StartsWith(Setting("MGS_FOUND_RASTER_UA") & "lost.jpg", boxes.Shown.Single)
+        End Using
+        ' The raster step lists the image found beside its table; it is kept in low quality.
+        Assert.Equal(w.Dir & "\PHOTO.jpg", f.dGrid.Item(0, 0).Value)
+        f.dGrid.Item(6, 0).Value = True
+        Using boxes As New ModalAnswers
+            f.cmdPack.PerformClick()
+            Assert.StartsWith(Setting("MSG_FINISH_PACK_UA"), boxes.Shown.First)
+        End Using
+        Dim wor() As String = File.ReadAllLines(Path.Combine(sOut, "city.WOR"), Text.Encoding.GetEncoding(1251))
+        Assert.Contains("Open Table ""Дороги\ROADS"" As ROADS Interactive", wor)
+        Assert.Contains("Open Table ""UNMAPPED\NOTES"" As NOTES Interactive", wor)
+        Assert.Contains("Set Map Window FrontWindow() Layer 1 Editable Off Selectable Off", wor)
+        Assert.Equal(2, ReadRows(Path.Combine(sOut, "Дороги", "ROADS.TAB")).Count)
+        Assert.True(File.Exists(Path.Combine(sOut, "CITIES_LOST_Map", "CITIES.TAB")))
+        Assert.True(File.Exists(Path.Combine(sOut, "support", "MAPINFOW.PEN")))
+        Assert.NotEqual(File.ReadAllBytes(w.Photo), File.ReadAllBytes(Path.Combine(sOut, "Дороги", "PHOTO.jpg")))
+        Assert.Contains("CommitTable: Дороги\ROADS.tab", File.ReadAllText(Path.Combine(Application.StartupPath, "wor_pack.txt"), Text.Encoding.Default))
+    End Sub
 
     <Fact>
     Public Sub CreateLayersArray_ReadsTablesWindowsLayersAndRasterPaths()

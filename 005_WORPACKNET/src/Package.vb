@@ -506,7 +506,8 @@ ERR_CreateLayerArray:
     '''<param name="sOutputPath">Путь для сохранения изображения</param>
     '''<param name="mimeType">Тип файла</param>
     Public Sub CreateQualityRaster(ByVal sInputPath As String, ByVal sOutputPath As String, ByVal mimeType As String)
-        Dim myBitMap As New Bitmap(sInputPath)
+        ' GDI+ reads and writes a path as it is given; GetFullPath gives it this system's separators.
+        Dim myBitMap As New Bitmap(Path.GetFullPath(sInputPath))
         Dim myEncoderParameter As EncoderParameter
         Dim myEncoderParameters As EncoderParameters
         Dim myImageCodecInfo As ImageCodecInfo
@@ -532,7 +533,7 @@ ERR_CreateLayerArray:
         ' Quality 1 is at the bottom of the 0–100 scale the JPEG encoder uses.
         myEncoderParameter = New EncoderParameter(myEncoder, 1)
         myEncoderParameters.Param(0) = myEncoderParameter
-        myBitMap.Save(sOutputPath, myImageCodecInfo, myEncoderParameters)
+        myBitMap.Save(Path.GetFullPath(sOutputPath), myImageCodecInfo, myEncoderParameters)
     End Sub
 
     '''<summary>
@@ -568,7 +569,7 @@ ERR_CreateLayerArray:
             ' The output keeps the width, height and chosen format, and every pixel becomes opaque
             ' white: FromArgb with three arguments sets alpha to 255. There is one SetPixel call
             ' per pixel, so a 4000 × 3000 image takes 12,000,000 calls.
-            bm = New Bitmap(sInputPath, True)
+            bm = New Bitmap(Path.GetFullPath(sInputPath), True)
             For x = 0 To bm.Width - 1
                 For y = 0 To bm.Height - 1
                     pixel = bm.GetPixel(x, y)
@@ -576,7 +577,7 @@ ERR_CreateLayerArray:
                     bm.SetPixel(x, y, null_pixel)
                 Next
             Next
-            bm.Save(sOutputPath, format)
+            bm.Save(Path.GetFullPath(sOutputPath), format)
         Catch err As System.ArgumentException
         End Try
     End Sub
