@@ -39,6 +39,7 @@ Public Class WORPACKNETTests
         App.WOR_LOG_TEXT = ""
         App.WOR_FILE_TEXT = ""
         App.WOR_INPUT_PATH = ""
+        Forms.frmBatch = Nothing
         Microsoft.Win32.Registry.SetValue(MapInfoKey, "", "{3D7B2F53-1A2C-4E4B-9E64-5A0B1F0C6D21}")
     End Sub
 
@@ -191,6 +192,173 @@ Public Class WORPACKNETTests
         Assert.True(File.Exists(Path.Combine(sOut, "support", "MAPINFOW.PEN")))
         Assert.NotEqual(File.ReadAllBytes(w.Photo), File.ReadAllBytes(Path.Combine(sOut, "Дороги", "PHOTO.jpg")))
         Assert.Contains("CommitTable: Дороги\ROADS.tab", File.ReadAllText(Path.Combine(Application.StartupPath, "wor_pack.txt"), Text.Encoding.Default))
+    End Sub
+
+    ''' <summary>Runs the wizard's first click for a flat package and returns the output folder.</summary>
+    Private Function StartStructureStep(ByVal f As frmWOR, ByVal w As Workspace, ByVal bEachLayer As Boolean) As String
+        Dim sOut As String = NewFolder()
+        f.txtWORPath.Text = w.Wor
+        f.txtWorNew.Text = sOut
+        f.txtName.Text = "city"
+        f.chkTree.Checked = False
+        f.chkRasterCopy.Checked = False
+        f.chkFont.Checked = False
+        f.chkPen.Checked = False
+        f.chkStructure.Checked = True
+        f.optAddFieldToEveryOne.Checked = bEachLayer
+        f.optAddFieldsToAll.Checked = Not bEachLayer
+        Using boxes As New ModalAnswers
+            f.cmdPack.PerformClick()
+            Assert.Empty(boxes.Shown)
+        End Using
+        Return sOut
+    End Function
+
+    Private Sub EndEdit(ByVal f As frmWOR, ByVal nCol As Integer, ByVal nRow As Integer, ByVal value As Object)
+        f.grdFields.Item(nCol, nRow).Value = value
+        f.GetType.GetMethod("grdFields_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.grdFields, New DataGridViewCellEventArgs(nCol, nRow)})
+    End Sub
+
+    <Fact>
+    Public Sub StructureStep_PerLayer_ChangesReachTheCommittedTable_AndThePackOpensInMapInfo()
+        Dim w As New Workspace
+        Dim f As frmWOR = OpenPacker()
+        f.chkOpenWOR.Checked = True
+        Dim sOut As String = StartStructureStep(f, w, True)
+        Assert.True(f.frAddFields.Visible)
+        Assert.Equal({"ROADS", "CITIES", "NOTES"}, f.lstLayers.Items.Cast(Of String))
+        f.lstLayers.SelectedIndex = 0
+        Assert.Equal({"NAME", "LANES"}, f.grdFields.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+        Assert.Equal(True, f.grdFields.Item(3, 1).Value)
+        Assert.Equal({"RowID", "NAME", "LANES"}, f.grdTableData.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+        Assert.Equal({"2", "H07", "2"}, f.grdTableData.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
+        f.cmdAddField.PerformClick()
+        EndEdit(f, 0, 2, "2road")
+        EndEdit(f, 2, 2, "300")
+        Assert.Equal({"_2road", "20"}, {f.grdFields.Item(0, 2).Value, CStr(f.grdFields.Item(2, 2).Value)})
+        f.grdFields.CurrentCell = f.grdFields.Item(0, 2)
+        f.cmdUp.PerformClick()
+        f.cmdApplyFields.PerformClick()
+        Using New ModalAnswers
+            f.cmdPack.PerformClick()
+        End Using
+        Assert.Equal({"NAME", "_2road", "LANES"}, ReadColumns(Path.Combine(sOut, "ROADS.TAB")))
+        Assert.Equal({"M06", "", "4"}, ReadRows(Path.Combine(sOut, "ROADS.TAB"))(0))
+        Dim sLog As String = File.ReadAllText(Environment.GetEnvironmentVariable("MAPINFO_STANDIN_LOG"))
+        Assert.Contains("Run Application """ & sOut & "\city.WOR""", sLog)
+        Assert.Contains("Visible = True", sLog)
+    End Sub
+
+    <Fact>
+    Public Sub StructureStep_RemovingTheLastFieldIsRefused_AndTableDataOpensInItsOwnWindow()
+        Dim w As New Workspace
+        Dim f As frmWOR = OpenPacker()
+        StartStructureStep(f, w, True)
+        f.lstLayers.SelectedIndex = 1
+        Using boxes As New ModalAnswers
+            f.cmdRemoveField.PerformClick()
+            Assert.Equal({Setting("MSG_STRUCTURE_NOFIELD_UA")}, boxes.Shown)
+        End Using
+        Assert.Equal(1, f.grdFields.RowCount)
+        Dim rows As String() = Nothing
+        Using New ModalAnswers(Function(win)
+                                   rows = DirectCast(win, frmTableData).grdTableData.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray
+                                   Return DialogResult.OK
+                               End Function)
+            f.cmnuOpenInNewWindow.PerformClick()
+        End Using
+        Assert.Equal({"Київ", "Львів", "Одеса"}, rows)
+        Assert.Equal(Setting("WIN_TABDATA_NAME_UA") & "CITIES", Forms.frmTableData.Text)
+        ' Export of the same grid as the context menu does it, through IxroVan.
+        Dim sXls As String = Path.Combine(NewFolder(), "cities.xls")
+        Call New IxroVan.IxroVan().XLSExport(sXls, "WOR_PACK_NET", "CITIES", f.grdTableData)
+        Assert.Equal("RowID" & vbTab & "CITY", File.ReadAllLines(sXls)(1))
+        Dim sHtm As String = Path.ChangeExtension(sXls, ".htm")
+        Call New IxroVan.IxroVan().HTMLExport(sHtm, "WOR_PACK_NET", "CITIES", f.grdTableData)
+        Assert.Contains("<td>3</td><td>Одеса</td>", File.ReadAllText(sHtm, Text.Encoding.GetEncoding(1251)))
+    End Sub
+
+    <Fact>
+    Public Sub StructureStep_NewFieldsForAllChosenLayers_ReachEveryCommittedTable()
+        Dim w As New Workspace
+        Dim f As frmWOR = OpenPacker()
+        Dim sOut As String = StartStructureStep(f, w, False)
+        Assert.Equal({"ROADS", "CITIES", "NOTES"}, f.lstToLayers.Items.Cast(Of String))
+        Assert.Equal(5, f.grdFields.RowCount)
+        f.cmdSelectAll.PerformClick()
+        f.lstToLayers.SetItemChecked(1, False)
+        Using New ModalAnswers
+            f.cmdPack.PerformClick()
+        End Using
+        Assert.Equal({"NAME", "LANES", "ID", "MapCode", "Label", "Text", "GeolCod"}, ReadColumns(Path.Combine(sOut, "ROADS.TAB")))
+        Assert.Equal({"NOTE", "ID", "MapCode", "Label", "Text", "GeolCod"}, ReadColumns(Path.Combine(sOut, "UNMAPPED", "NOTES.TAB")))
+        Assert.Equal({"CITY"}, ReadColumns(Path.Combine(sOut, "CITIES.TAB")))
+    End Sub
+
+    <Fact>
+    Public Sub ColumnSizes_TableSuffixes_AndFullNames_FollowTheirRules()
+        Dim w As New Workspace
+        Dim pkg As New Package
+        Assert.Equal({255, 255, 255, 40, 20, 20, 12}, {pkg.GetColumnSize("300", Package.COL_TYPE.COL_TYPE_CHAR), pkg.GetColumnSize("0", Package.COL_TYPE.COL_TYPE_CHAR),
+            pkg.GetColumnSize("abc", Package.COL_TYPE.COL_TYPE_CHAR), pkg.GetColumnSize("40", Package.COL_TYPE.COL_TYPE_CHAR), pkg.GetColumnSize("", Package.COL_TYPE.COL_TYPE_DECIMAL),
+            pkg.GetColumnSize("25", Package.COL_TYPE.COL_TYPE_DECIMAL), pkg.GetColumnSize("12", Package.COL_TYPE.COL_TYPE_DECIMAL)}.Select(Function(n) CInt(n)))
+        Dim Hidden As Func(Of String, String, String) = Function(sName, sArg) CStr(GetType(Package).GetMethod(sName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pkg, {sArg}))
+        Assert.Equal({"ROADS", "ROADS", "ROADS", ""}, {"ROADS Interactive", "ROADS ReadOnly Hide", "ROADS Hide", "ROADS"}.Select(Function(s) Hidden("GetOpenTableType", s)))
+        pkg.CreateLayersArray(w.Wor)
+        Assert.Equal({"Roads_map\ROADS", "Roads_map\roads", "CITIES_LOST_Map\CITIES", "NOTES", "OTHER"}, {"ROADS", "roads", "CITIES", "NOTES", "OTHER"}.Select(Function(s) Hidden("CreateFullName", s)))
+    End Sub
+
+    <Fact>
+    Public Sub Rasters_AreFoundByPathOrBesideTheTable_AndCopiedInLowQualityOrEmpty()
+        Dim w As New Workspace
+        Dim pkg As New Package
+        Dim sOther As String = NewFolder()
+        Assert.Equal(w.Photo, pkg.SearchRaster(WriteRaster(sOther, "AERIAL", w.Photo)))
+        Assert.Equal(w.Dir & "\PHOTO.jpg", pkg.SearchRaster(Path.Combine(w.Dir, "PHOTO.TAB")))
+        Assert.Equal("", pkg.SearchRaster(Path.Combine(w.Dir, "LOST.TAB")))
+        pkg.CreateLayersArray(w.Wor)
+        Using New ModalAnswers(DialogResult.No)
+            pkg.PrepCreateEmptyRaster()
+        End Using
+        For Each mode As Package.RasterCopy In {Package.RasterCopy.RASTER_COPY, Package.RasterCopy.RASTER_LOW_COPY, Package.RasterCopy.RASTER_COPY_EMPTY}
+            App.WOR_OUTPUT_DIR = NewFolder()
+            pkg.ARR_RASTER(1, 0) = mode
+            pkg.CreateRaster(False)
+            Dim sCopy As String = Path.Combine(App.WOR_OUTPUT_DIR, "PHOTO.jpg")
+            Assert.Equal(mode = Package.RasterCopy.RASTER_COPY, File.ReadAllBytes(sCopy).SequenceEqual(File.ReadAllBytes(w.Photo)))
+            Using copy As New Bitmap(sCopy)
+                Assert.Equal(New Size(64, 48), copy.Size)
+                Assert.Equal(mode = Package.RasterCopy.RASTER_COPY_EMPTY, Enumerable.Range(0, 64).All(Function(x) copy.GetPixel(x, x \ 2).GetBrightness > 0.95))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Batch_ChecksFolderAndWorkspaces_ThenPacksEachIntoItsOwnFolder()
+        Dim w As New Workspace
+        Dim sOut As String = NewFolder()
+        Forms.frmBatch = Nothing
+        Dim f As frmBatch = Forms.frmBatch
+        f.Show()
+        Using boxes As New ModalAnswers
+            f.txtBatchPath.Text = "/nonexistent/"
+            f.cmdBatchPack.PerformClick()
+            f.txtBatchPath.Text = sOut & "/"
+            f.grid.Item(1, 0).Value = "/nonexistent/city.wor"
+            f.cmdBatchPack.PerformClick()
+            Assert.Equal({Setting("DLG_SELECT_DIR_UA"), Setting("DLG_BATCH_NOWOR_UA")}, boxes.Shown)
+        End Using
+        f.grid.Item(1, 0).Value = w.Wor
+        f.grid.Item(3, 0).Value = True
+        f.grid.Item(4, 0).Value = True
+        Using boxes As New ModalAnswers
+            f.cmdBatchPack.PerformClick()
+            Assert.StartsWith(Setting("ERR_RUN_APP_UA") & "notepad.exe ", boxes.Shown.Single)
+        End Using
+        Dim wor As String = File.ReadAllText(Path.Combine(sOut, "city_wor", "city.wor"), Text.Encoding.GetEncoding(1251))
+        Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", wor)
+        Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "CITIES_LOST_Map", "CITIES.TAB")))
+        Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "support", "MAPINFOW.PEN")))
     End Sub
 
     <Fact>

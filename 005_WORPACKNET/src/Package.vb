@@ -1302,9 +1302,10 @@ ERR_PackingWOR:
             ' closed.
             If sTable = ARR_LAYERS_INFO(0, i).ToString And ARR_LAYERS_INFO(6, i) = True Then
                 Dim LayerStructArr() As String
-                ' AppendLine ends each statement with CR LF. Splitting on CR leaves a leading LF
-                ' that Trim removes, and the empty piece after the last CR is skipped.
-                LayerStructArr = ARR_LAYERS_INFO(7, i).ToString.Split(Chr(13))
+                ' AppendLine ends each statement with the system's line break (CR LF on Windows, LF
+                ' under Mono). Splitting on LF leaves a trailing CR that Trim removes, and the empty
+                ' piece after the last LF is skipped.
+                LayerStructArr = ARR_LAYERS_INFO(7, i).ToString.Split(Chr(10))
                 MI.Do("Open Table " + Chr(34) + sPath + Chr(34) + " as REBUILD_TABLE")
                 For Each sLine As String In LayerStructArr
                     If sLine.StartsWith(Chr(10)) Then

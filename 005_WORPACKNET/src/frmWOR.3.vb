@@ -248,11 +248,11 @@ On Error GoTo ShowError
 
                         ' The hidden ColID gives a name to a field left blank. For example, a
                         ' blank row with ColID 1003 becomes FIELD_1003 in step 5.
-                        .Item("colID", 0).Value = 1001
-                        .Item("colID", 1).Value = 1002
-                        .Item("colID", 2).Value = 1003
-                        .Item("colID", 3).Value = 1004
-                        .Item("colID", 4).Value = 1005
+                        .Item("ColID", 0).Value = 1001
+                        .Item("ColID", 1).Value = 1002
+                        .Item("ColID", 2).Value = 1003
+                        .Item("ColID", 3).Value = 1004
+                        .Item("ColID", 4).Value = 1005
                     Else
                         grdTableData.Visible = True
                         GroupBox13.Visible = False
