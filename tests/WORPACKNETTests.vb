@@ -8,7 +8,7 @@ Public Class Workspace
     Public ReadOnly Wor As String
     Public ReadOnly Photo As String
 
-    Public Sub New()
+    Public Sub New(Optional ByVal bLost As Boolean = True)
         WriteTable(Dir, "ROADS", {"NAME Char (20)", "LANES Char (2) Index 1"}, {({"M06", "4"}), ({"H07", "2"})}, True)
         WriteTable(Dir, "CITIES", {"CITY Char (30)"}, {({"Київ"}), ({"Львів"}), ({"Одеса"})}, True)
         WriteTable(Dir, "NOTES", {"NOTE Char (40)"}, {({"unmapped"})})
@@ -22,8 +22,8 @@ Public Class Workspace
         WriteRaster(Dir, "PHOTO", "PHOTO.jpg")
         WriteRaster(Dir, "LOST", "lost.jpg")
         Wor = WriteWorkspace(Path.Combine(Dir, "city.wor"), "Open Table ""ROADS"" As ROADS Interactive", "Open Table ""CITIES"" As CITIES Interactive",
-            "Open Table ""NOTES"" As NOTES Interactive", "Open Table ""PHOTO"" As PHOTO Interactive", "Open Table ""LOST"" As LOST Interactive",
-            "Map From ROADS, CITIES, PHOTO", "Set Window FrontWindow() Title ""Roads map""", "Map From CITIES, LOST")
+            "Open Table ""NOTES"" As NOTES Interactive", "Open Table ""PHOTO"" As PHOTO Interactive", If(bLost, "Open Table ""LOST"" As LOST Interactive", ""),
+            "Map From ROADS, CITIES, PHOTO", "Set Window FrontWindow() Title ""Roads map""", If(bLost, "Map From CITIES, LOST", "Map From CITIES"))
     End Sub
 End Class
 
@@ -359,6 +359,91 @@ Public Class WORPACKNETTests
         Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", wor)
         Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "CITIES_LOST_Map", "CITIES.TAB")))
         Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "support", "MAPINFOW.PEN")))
+    End Sub
+
+    ''' <summary>Puts the 7-Zip stand-in beside the program (the startup folder) or takes it away.</summary>
+    Private Sub Install7Zip(ByVal bInstall As Boolean)
+        Dim s7z As String = Path.Combine(Application.StartupPath, "7z")
+        If Directory.Exists(s7z) Then Directory.Delete(s7z, True)
+        If bInstall Then My.Computer.FileSystem.CopyDirectory(Path.Combine(App.Info.DirectoryPath, "7z"), s7z)
+    End Sub
+
+    <Fact>
+    Public Sub Archive_WritesTheChosenFormatWithLevelAndPassword_AndEmptiesTheTempFolder()
+        Install7Zip(False)
+        Assert.False(OpenPacker().optArchPackage.Enabled)
+        Install7Zip(True)
+        For Each bSFX As Boolean In {False, True}
+            Dim w As New Workspace
+            Dim sOut As String = NewFolder()
+            Dim f As frmWOR = OpenPacker()
+            f.optArchPackage.Checked = True
+            f.txtWORPath.Text = w.Wor
+            f.txtWorNew.Text = sOut
+            f.txtName.Text = "city"
+            f.chkRasterCopy.Checked = False
+            f.chkFont.Checked = False
+            f.cmdPack.PerformClick()
+            Assert.True(f.frZIP.Visible)
+            f.optZIP.Checked = True
+            f.optMax.Checked = True
+            f.optSFX.Checked = bSFX
+            f.chk7Z_SetPassword.Checked = True
+            f.masktxt7Z_Password.Text = "secret1"
+            f.masktxt7Z_CheckPassword.Text = "secret1"
+            Using boxes As New ModalAnswers
+                f.cmdPack.PerformClick()
+                Assert.StartsWith(Setting("ERR_RUN_APP_UA") & App.Info.DirectoryPath & "\7z\7z.exe -mx7 " & If(bSFX, "-sfx7z.sfx ", "") & "a """ & sOut & "\city." & If(bSFX, "exe", "zip"), boxes.Shown.First)
+            End Using
+            Dim sArchive As String = Path.Combine(sOut, If(bSFX, "city.exe", "city.zip"))
+            Dim list As Process = Process.Start(New ProcessStartInfo(Path.Combine(App.Info.DirectoryPath, "7z", "7z.exe"), "l -slt -psecret1 """ & sArchive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim sList As String = list.StandardOutput.ReadToEnd()
+            Assert.Contains("Path = city.WOR", sList)
+            Assert.Contains("Encrypted = +", sList)
+            Assert.Empty(Directory.GetFiles(Path.Combine(Application.StartupPath, "temp"), "*", SearchOption.AllDirectories))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PasswordBoxes_WantFourCharacters_AndTheSameTextTwice()
+        Dim f As frmWOR = OpenPacker()
+        Dim Leave As Action(Of String, Control) = Sub(sName, box) f.GetType.GetMethod(sName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {box, EventArgs.Empty})
+        f.chk7Z_SetPassword.Checked = True
+        Using boxes As New ModalAnswers
+            f.masktxt7Z_Password.Text = "abc"
+            Leave("masktxt7Z_Password_Leave", f.masktxt7Z_Password)
+            Assert.False(f.masktxt7Z_CheckPassword.Enabled)
+            f.masktxt7Z_Password.Text = "abcd"
+            Leave("masktxt7Z_Password_Leave", f.masktxt7Z_Password)
+            Assert.True(f.masktxt7Z_CheckPassword.Enabled)
+            f.masktxt7Z_CheckPassword.Text = "abce"
+            Leave("masktxt7Z_CheckPassword_Leave", f.masktxt7Z_CheckPassword)
+            Assert.Equal({Setting("MSG_PASS_UA"), Setting("MSG_PASS_DIFFERENT_UA")}, boxes.Shown)
+        End Using
+        Assert.Equal("", f.masktxt7Z_CheckPassword.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CommandLine_PacksWithoutTheMainWindow()
+        Dim w As New Workspace(bLost:=False)
+        Dim sOut As String = NewFolder()
+        Dim sReport As String = Path.Combine(App.Info.DirectoryPath, "wor_pack.txt")
+        File.Delete(sReport)
+        Dim args As String = """" & Path.Combine(App.Info.DirectoryPath, "WOR_PACK_NET.exe") & """ /online=1 /input=" & w.Wor & " /output=" & sOut & "/city.WOR /pen=1 /raster=1 /unmap=0"
+        Using run As Process = Process.Start(New ProcessStartInfo("mono", args) With {.UseShellExecute = False})
+            ' The package and its report are complete when the finish message (which waits for a
+            ' person) appears.
+            Dim limit As Date = Now.AddSeconds(60)
+            Do Until File.Exists(sReport) OrElse Now > limit OrElse run.HasExited
+                Threading.Thread.Sleep(200)
+            Loop
+            Threading.Thread.Sleep(500)
+            If Not run.HasExited Then run.Kill()
+        End Using
+        Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", File.ReadAllText(Path.Combine(sOut, "city.WOR"), Text.Encoding.GetEncoding(1251)))
+        Assert.True(File.Exists(Path.Combine(sOut, "UNMAPPED", "NOTES.TAB")))
+        Assert.True(File.Exists(Path.Combine(sOut, "support", "MAPINFOW.PEN")))
+        Assert.Contains("Found reference to raster:" & w.Dir & "\PHOTO.jpg", File.ReadAllText(sReport, Text.Encoding.Default))
     End Sub
 
     <Fact>
