@@ -8,7 +8,7 @@ Imports System.Runtime.InteropServices
 Imports System.Text
 Imports System.Text.RegularExpressions
 
-<ProgId("MapInfo.Application"), ComVisible(True)>
+<ProgId("MapInfo.Application"), ComVisible(True), Guid("3D7B2F53-1A2C-4E4B-9E64-5A0B1F0C6D21")>
 Public Class MapInfoApplication
     Private Shared ReadOnly Enc As Encoding = Encoding.GetEncoding(1251)
     Private Const DefaultCoordSys As String = "CoordSys Earth Projection 1, 104"

@@ -58,6 +58,7 @@ Public Class WORPACKNETTests
     <Fact>
     Public Sub FirstStart_AsksTheLanguageAndStoresIt_LaterStartsUseIt()
         Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
+        Dim sLanguage As Object = Microsoft.Win32.Registry.GetValue(UserKey, "UILanguage", "")
         Try
             Microsoft.Win32.Registry.SetValue(UserKey, "UILanguage", "")
             Using dialogs As New ModalAnswers(Function(f)
@@ -79,6 +80,7 @@ Public Class WORPACKNETTests
             Assert.Equal("Pack", New frmWOR().cmdPack.Text)
         Finally
             Threading.Thread.CurrentThread.CurrentUICulture = culture
+            Microsoft.Win32.Registry.SetValue(UserKey, "UILanguage", If(sLanguage, ""))
         End Try
     End Sub
 
@@ -92,6 +94,11 @@ Public Class WORPACKNETTests
         Assert.StartsWith("WOR_PACK_NET v2.4", f.Text)
         Assert.Equal("Змінити мову ", f.tbtnChangeLanguage.ToolTipText)
         Assert.Equal("Експортувати", f.cmnuExport.Text)
+        ' The mail button does what the mail link does: it starts mail, or says that it cannot.
+        Using boxes As New ModalAnswers
+            f.tbtnMail.PerformClick()
+            Assert.True(boxes.Shown.All(Function(m) m = Setting("ERR_MAIL_UA")))
+        End Using
         Dim nColumns As Integer
         Using New ModalAnswers(Function(batch)
                                    nColumns = DirectCast(batch, frmBatch).grid.ColumnCount

@@ -324,7 +324,7 @@ Partial Public Class frmWOR
     End Sub
 
     'Обробник при кліку на пошту автора програми
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked, tbtnMail.Click
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.LinkClicked, tbtnMail.Click
         On Error GoTo Err
         ' If no mail handler is registered, Process.Start fails and a message is shown instead.
         Process.Start("mailto:author@mail.example")
