@@ -164,7 +164,6 @@ Public Class WORPACKNETTests
         f.txtWorNew.Text = sOut
         f.txtName.Text = "city"
         f.chkRenameDir.Checked = True
-        f.chkFont.Checked = False
         f.cmdPack.PerformClick()
         ' The rename step lists the map folders; a double-click lists the layers of one.
         Assert.True(f.frRenameDir.Visible)

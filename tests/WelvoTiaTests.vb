@@ -118,11 +118,15 @@ Public Class WelvoTiaTests
     End Sub
 
     <Fact>
-    Public Sub Save_AsksBeforeOverwriting_AndCancelKeepsTheFile()
+    Public Sub Save_WithoutANameOpensTheSaveDialog_AndAsksBeforeOverwriting()
         Dim sFile As String = Path.Combine(NewFolder(), "brushes.ini")
         File.WriteAllText(sFile, "keep")
         Dim f As frmMakeBrush = OpenBrushMaker()
         f.cmdAdd.PerformClick()
+        Using dialogs As New ModalAnswers(DialogResult.Cancel)
+            f.SaveToolStripButton.PerformClick()
+            Assert.Equal({"Зберегти файл заливок"}, dialogs.Shown)
+        End Using
         f.GetType.GetField("sFile", Hidden).SetValue(f, sFile)
         Using boxes As New ModalAnswers(DialogResult.Cancel)
             f.SaveToolStripButton.PerformClick()
