@@ -32,6 +32,13 @@ Public Class ModalAnswers
     Public Sub Dispose() Implements IDisposable.Dispose
         Clock.Dispose()
     End Sub
+
+    ''' <summary>Answers a save or open dialog with sFile, as a person types it and clicks the button.</summary>
+    Public Shared Function ChooseFile(ByVal dialog As Form, ByVal sFile As String) As DialogResult
+        dialog.Controls.Cast(Of Control).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.Text = "").Text = sFile
+        dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+        Return DialogResult.OK
+    End Function
 End Class
 
 ''' <summary>Input files for the MapInfo stand-in, and what it received.</summary>

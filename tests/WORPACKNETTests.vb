@@ -160,9 +160,12 @@ Public Class WORPACKNETTests
         Dim w As New Workspace
         Dim sOut As String = NewFolder()
         Dim f As frmWOR = OpenPacker()
-        f.txtWORPath.Text = w.Wor
+        ' The workspace is chosen in the open dialog; its name becomes the package name.
+        Using New ModalAnswers(Function(d) ModalAnswers.ChooseFile(d, w.Wor))
+            f.GetType.GetMethod("PictureBox1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.PictureBox1, EventArgs.Empty})
+        End Using
+        Assert.Equal({w.Wor, "city"}, {f.txtWORPath.Text, f.txtName.Text})
         f.txtWorNew.Text = sOut
-        f.txtName.Text = "city"
         f.chkRenameDir.Checked = True
         f.cmdPack.PerformClick()
         ' The rename step lists the map folders; a double-click lists the layers of one.
@@ -275,13 +278,16 @@ Public Class WORPACKNETTests
         End Using
         Assert.Equal({"Київ", "Львів", "Одеса"}, rows)
         Assert.Equal(Setting("WIN_TABDATA_NAME_UA") & "CITIES", Forms.frmTableData.Text)
-        ' Export of the same grid as the context menu does it, through IxroVan.
+        ' Export asks for a file, writes it through IxroVan and hands it to the shell.
         Dim sXls As String = Path.Combine(NewFolder(), "cities.xls")
-        Call New IxroVan.IxroVan().XLSExport(sXls, "WOR_PACK_NET", "CITIES", f.grdTableData)
+        For Each sFile As String In {sXls, Path.ChangeExtension(sXls, ".htm")}
+            Using boxes As New ModalAnswers(Function(d) If(d.Text = "Експортувати у файл", ModalAnswers.ChooseFile(d, sFile), DialogResult.OK))
+                f.cmnuExport.PerformClick()
+                Assert.StartsWith(Setting("ERR_RUN_APP_UA") & "explorer.exe """ & sFile, boxes.Shown.Last)
+            End Using
+        Next
         Assert.Equal("RowID" & vbTab & "CITY", File.ReadAllLines(sXls)(1))
-        Dim sHtm As String = Path.ChangeExtension(sXls, ".htm")
-        Call New IxroVan.IxroVan().HTMLExport(sHtm, "WOR_PACK_NET", "CITIES", f.grdTableData)
-        Assert.Contains("<td>3</td><td>Одеса</td>", File.ReadAllText(sHtm, Text.Encoding.GetEncoding(1251)))
+        Assert.Contains("<td>3</td><td>Одеса</td>", File.ReadAllText(Path.ChangeExtension(sXls, ".htm"), Text.Encoding.GetEncoding(1251)))
     End Sub
 
     <Fact>
