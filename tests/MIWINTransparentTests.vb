@@ -47,7 +47,10 @@ Public Class MIWINTransparentTests
         Dim sTab As String = WriteTable(NewFolder(), "Roads 1", {"NAME Char (20)"}, {({"M06"})})
         Dim f As frmMain = OpenForm()
         f.optTAB.Checked = True
-        f.txtTAB.Text = sTab
+        Using New ModalAnswers(Function(d) ModalAnswers.ChooseFile(d, sTab))
+            f.cmdBrowseTAB.PerformClick()
+        End Using
+        Assert.Equal(sTab, f.txtTAB.Text)
         Using boxes As New ModalAnswers
             f.cmdOpen.PerformClick()
             Assert.StartsWith("Помилка ", boxes.Shown.Single)

@@ -97,8 +97,9 @@ Public Class WelvoTiaTests
         Assert.Equal("25", IniFile.sGetINI(sFile, "BRUSH_1", "Pattern", ""))
         f.NewToolStripButton.PerformClick()
         Assert.Equal(1, f.grdColor.RowCount)
-        f.GetType.GetField("sFile", Hidden).SetValue(f, sFile)
-        CallHidden(f, "ReadFromFile")
+        Using New ModalAnswers(Function(d) ModalAnswers.ChooseFile(d, sFile))
+            f.OpenToolStripButton.PerformClick()
+        End Using
         Assert.Equal(saved, {Cells(f, 0), Cells(f, 1)})
         ' The samples are repainted: brush 2's dots (white in tile 01) now take its black foreground.
         Dim dot As Point = FindPixel(MI_Brush.CreateImg(0, 1), Color.FromArgb(255, 255, 255, 255))
