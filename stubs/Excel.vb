@@ -2,7 +2,6 @@
 ' CreateObject("Excel.Application"). It is not Excel: it holds one sheet of cell texts and knows only
 ' the members XLSExport calls. SaveAs writes the sheet as plain text, one line a row, cells separated
 ' by tabs.
-Imports System.Runtime.InteropServices
 
 <ProgId("Excel.Application"), ComVisible(True)>
 Public Class ExcelApplication

@@ -3,10 +3,6 @@
 ' map windows and queries it was told about, read from the .TAB and .DAT files it is pointed at,
 ' and answers Do and Eval from that model. Every call is appended to the log file named by the
 ' environment variable MAPINFO_STANDIN_LOG (default: mapinfo-standin.log in the temp folder).
-Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Text
-Imports System.Text.RegularExpressions
 
 <ProgId("MapInfo.Application"), ComVisible(True), Guid("3D7B2F53-1A2C-4E4B-9E64-5A0B1F0C6D21")>
 Public Class MapInfoApplication

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-
 ''' <summary>
 ''' Answers the modal windows (message boxes and dialogs) that the code under test opens, so a test
 ''' runs without a person. Each window's text is kept in Shown; a message box gives its message.

@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class IxroVanTests
     Private Function Grid() As DataGridView
         Dim g As New DataGridView With {.AllowUserToAddRows = False}

@@ -1,5 +1,3 @@
-Imports System.IO
-Imports Xunit
 Imports MI_WIN_Transparent
 Imports Microsoft.VisualBasic.Compatibility
 

@@ -1,5 +1,3 @@
-Imports System.IO
-Imports Xunit
 Imports WOR_PACK_NET
 
 ''' <summary>A workspace to pack: two map windows, a table in both, an unmapped table and two rasters.</summary>
