@@ -74,7 +74,7 @@ Public Class MapInfoApplication
         m = Match(s, "^Create Table ""(\w+)"" \((.+)\) file ""(.+?)""")
         If m.Success Then CreateTable(m.Groups(1).Value, m.Groups(2).Value, PathOf(m.Groups(3).Value, Nothing)) : Return
         m = Match(s, "^Create Map For (\w+)\s+(CoordSys .+)$")
-        If m.Success Then TableOf(m.Groups(1).Value).Mappable = True : CoordSys = m.Groups(2).Value : Return
+        If m.Success Then TableOf(m.Groups(1).Value) : CoordSys = m.Groups(2).Value : Return
         m = Match(s, "^INSERT INTO (\w+) VALUES\s*\((.*)\)$")
         If m.Success Then InsertRow(TableOf(m.Groups(1).Value), SplitArgs(m.Groups(2).Value)) : Return
         m = Match(s, "^Update (\w+) Set obj\s*=\s*(.+?) Where RowID\s*=\s*(\d+)$")
@@ -389,7 +389,7 @@ Public Class MapInfoApplication
         Return sPath
     End Function
 
-    Private Shared Function Num(ByVal s As String) As Double
+    Friend Shared Function Num(ByVal s As String) As Double
         Return Double.Parse(s, Globalization.CultureInfo.InvariantCulture)
     End Function
 
@@ -546,7 +546,6 @@ Friend Class MITable
     Public Type As Integer
     Public Columns As New List(Of MIColumn)
     Public Rows As New List(Of MIRow)
-    Public Mappable As Boolean
     ''' <summary>Created or changed in this session: a commit writes it from the model.</summary>
     Public Changed As Boolean
 
@@ -587,7 +586,7 @@ Friend Class MITable
                 ' one region a row.
                 Dim parts() As String = If(i < objects.Length, objects(i).Split(" "c), New String() {})
                 If parts.Length = 3 AndAlso parts(0) = "Point" Then
-                    t.Rows(i).Obj = New MIObject With {.Type = "Point", .X = Double.Parse(parts(1), Globalization.CultureInfo.InvariantCulture), .Y = Double.Parse(parts(2), Globalization.CultureInfo.InvariantCulture)}
+                    t.Rows(i).Obj = New MIObject With {.Type = "Point", .X = MapInfoApplication.Num(parts(1)), .Y = MapInfoApplication.Num(parts(2))}
                 ElseIf Not (parts.Length = 1 AndAlso parts(0) = "") Then
                     t.Rows(i).Obj = New MIObject With {.Type = "Region"}
                 End If
