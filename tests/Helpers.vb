@@ -38,6 +38,17 @@ Public Class ModalAnswers
     End Function
 End Class
 
+''' <summary>Typing in a grid cell as a person does: the cell's editor, then the end of the edit.</summary>
+Public Module GridTyping
+    ''' <summary>True when the grid took the text and left edit mode.</summary>
+    Public Function TypeInto(ByVal grid As DataGridView, ByVal nCol As Integer, ByVal nRow As Integer, ByVal sText As String) As Boolean
+        grid.CurrentCell = grid.Item(nCol, nRow)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = sText
+        Return grid.EndEdit()
+    End Function
+End Module
+
 ''' <summary>Input files for the MapInfo stand-in, and what it received.</summary>
 Public Module MapInfoFiles
     Private ReadOnly Enc As Text.Encoding = Text.Encoding.GetEncoding(1251)

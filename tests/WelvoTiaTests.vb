@@ -50,26 +50,40 @@ Public Class WelvoTiaTests
         Assert.Equal(Color.FromArgb(255, 255, 0, 77), DirectCast(f.grdColor.Item(11, 0).Value, Bitmap).GetPixel(5, 5))
         f.grdColor.Item(6, 0).Value = True
         Assert.False(f.grdColor.Item(8, 0).ReadOnly)
-        f.grdColor.Item(4, 0).Value = "abc"
+        ' Text typed over a clamped value, and over a new row's value, reaches the check and gives zeros.
+        Assert.True(TypeInto(f.grdColor, 4, 0, "abc"))
         Assert.Equal({"0", "0", "0", "0", "0", "0"}, {3, 4, 5, 7, 8, 9}.Select(Function(c) CStr(f.grdColor.Item(c, 0).Value)))
+        f.cmdAdd.PerformClick()
+        Assert.True(TypeInto(f.grdColor, 5, 1, "xyz"))
+        Assert.Equal("0", f.grdColor.Item(5, 1).Value)
     End Sub
 
     <Fact>
-    Public Sub PatternPicker_OpensAtTheCell_AndAClickStoresPatternAndImage()
+    Public Sub PatternPicker_OpensAtTheCell_AClickStoresPatternAndImage_AndGivesTheWindowBack()
         Dim f As frmMakeBrush = OpenBrushMaker()
         f.cmdAdd.PerformClick()
         f.cmdAdd.PerformClick()
-        Using dialogs As New ModalAnswers(DialogResult.Cancel)
+        ' The picker is answered through its own handlers: a click on a tile, then Escape.
+        Using dialogs As New ModalAnswers(Function(picker)
+                                              CallHidden(picker, "grdImg_CellContentClick", Nothing, New DataGridViewCellEventArgs(3, 2))
+                                              Return picker.DialogResult
+                                          End Function)
             CallHidden(f, "grdColor_CellDoubleClick", f.grdColor, New DataGridViewCellEventArgs(2, 1))
-            Assert.Equal(1, f.RowID)
             Assert.Single(dialogs.Shown)
         End Using
-        CallHidden(WelvoTia.My.MyProject.Forms.frmImg, "grdImg_CellContentClick", Nothing, New DataGridViewCellEventArgs(3, 2))
+        Assert.Equal(1, f.RowID)
+        Assert.True(f.Enabled)
         Assert.Equal("32", f.grdColor.Item(12, 1).Value)
         Assert.Equal(MI_Brush.CreateImg(3, 2).GetPixel(0, 0), DirectCast(f.grdColor.Item(2, 1).Value, Bitmap).GetPixel(0, 0))
-        WelvoTia.My.MyProject.Forms.frmImg.Show()
-        CallHidden(WelvoTia.My.MyProject.Forms.frmImg, "grdImg_KeyPress", Nothing, New KeyPressEventArgs(Chr(27)))
+        Using New ModalAnswers(Function(picker)
+                                   CallHidden(picker, "grdImg_KeyPress", Nothing, New KeyPressEventArgs(Chr(27)))
+                                   Return picker.DialogResult
+                               End Function)
+            CallHidden(f, "grdColor_CellDoubleClick", f.grdColor, New DataGridViewCellEventArgs(2, 0))
+        End Using
+        Assert.True(f.Enabled)
         Assert.False(WelvoTia.My.MyProject.Forms.frmImg.Visible)
+        Assert.Equal("10", f.grdColor.Item(12, 0).Value)
     End Sub
 
     <Fact>

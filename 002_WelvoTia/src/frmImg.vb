@@ -6,12 +6,14 @@ Public Class frmImg
         frmMakeBrush.grdColor.Item(12, frmMakeBrush.RowID).Value = (e.ColumnIndex & e.RowIndex).ToString
         frmMakeBrush.grdColor.Item(2, frmMakeBrush.RowID).Value = img
         Application.DoEvents()
-        Me.Hide()
+        ' Setting DialogResult closes the modal picker and gives the Brush Maker back; the picker
+        ' instance stays for the next use.
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub grdImg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdImg.KeyPress
         ' Character 27 is Escape.
         If e.KeyChar = Chr(27) Then
-            Me.Hide()
+            Me.DialogResult = DialogResult.Cancel
         End If
     End Sub
     Private Sub frmImg_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

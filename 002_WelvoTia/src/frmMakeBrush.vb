@@ -185,12 +185,12 @@ P:
 ' writes from coming back into this handler.
 P:
         bOpen = True
-        grdColor.Item(3, e.RowIndex).Value = 0
-        grdColor.Item(4, e.RowIndex).Value = 0
-        grdColor.Item(5, e.RowIndex).Value = 0
-        grdColor.Item(7, e.RowIndex).Value = 0
-        grdColor.Item(8, e.RowIndex).Value = 0
-        grdColor.Item(9, e.RowIndex).Value = 0
+        grdColor.Item(3, e.RowIndex).Value = "0"
+        grdColor.Item(4, e.RowIndex).Value = "0"
+        grdColor.Item(5, e.RowIndex).Value = "0"
+        grdColor.Item(7, e.RowIndex).Value = "0"
+        grdColor.Item(8, e.RowIndex).Value = "0"
+        grdColor.Item(9, e.RowIndex).Value = "0"
         bOpen = False
         Resume Next
     End Sub
@@ -231,7 +231,7 @@ P:
     End Sub
 
     Private Sub ChangeValue(ByVal ColID As Short, ByVal RowID As Short, ByVal Value As Short)
-        grdColor.Item(ColID, RowID).Value = Value
+        grdColor.Item(ColID, RowID).Value = CStr(Value)
     End Sub
 
     Private Sub grdColor_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdColor.MouseHover
@@ -243,16 +243,16 @@ P:
         'Номер колонки в коді повинен відповідати відповідному номеру в дизайні форми.
         'Всі зчитані значення присвоюватись не повинні, тільки ті, що не мають явного значення!
         grdColor.Item(2, e.RowIndex).Value = MI_Brush.CreateImg(1, 0) 'Малюнок 
-        grdColor.Item(3, e.RowIndex).Value = 0
-        grdColor.Item(4, e.RowIndex).Value = 0
-        grdColor.Item(5, e.RowIndex).Value = 0
+        grdColor.Item(3, e.RowIndex).Value = "0"
+        grdColor.Item(4, e.RowIndex).Value = "0"
+        grdColor.Item(5, e.RowIndex).Value = "0"
         grdColor.Item(6, e.RowIndex).Value = 0 'З фоном чи без
         grdColor.Item(7, e.RowIndex).ReadOnly = True 'Фоновий колір R
         grdColor.Item(8, e.RowIndex).ReadOnly = True 'Фоновий колір G
         grdColor.Item(9, e.RowIndex).ReadOnly = True 'Фоновий колір B
-        grdColor.Item(7, e.RowIndex).Value = 0 'Фоновий колір R
-        grdColor.Item(8, e.RowIndex).Value = 0 'Фоновий колір G
-        grdColor.Item(9, e.RowIndex).Value = 0 'Фоновий колір B
+        grdColor.Item(7, e.RowIndex).Value = "0" 'Фоновий колір R
+        grdColor.Item(8, e.RowIndex).Value = "0" 'Фоновий колір G
+        grdColor.Item(9, e.RowIndex).Value = "0" 'Фоновий колір B
         ' Column 11 is read-only so the preview changes only from code.
         grdColor.Columns(11).ReadOnly = True 'Перепис(зображення кольору)
         grdColor.Item(11, e.RowIndex).Value = MI_Brush.CreateImg(1, 0) 'Перепис(зображення кольору) 
