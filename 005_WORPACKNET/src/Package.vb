@@ -669,7 +669,7 @@ ERR_CreateLayerArray:
         ' Every value comes back as a string, and DPI is the horizontal resolution only. A flag
         ' outside the four values returns "".
         GetRasterProp = ""
-        Dim myBitMap As New Bitmap(sRaster, True)
+        Dim myBitMap As New Bitmap(Path.GetFullPath(sRaster), True)
 
         If nFlags = RasterPropertiesFlags.rasterWidth Then
             GetRasterProp = myBitMap.Width

@@ -465,7 +465,7 @@ On Error GoTo ShowError
                 packager.ShowMI_WOR(My.Application.WOR_OUTPUT_PATH)
             End If
             If chkOpenFolder.Checked Then
-                packager.RunProcess(My.Application.WOR_OUTPUT_DIR, False)
+                packager.RunProcess("explorer.exe " & Chr(34) & My.Application.WOR_OUTPUT_DIR & Chr(34), False)
             End If
             If chkOpenReport.Checked Then
                 ' The report opened here is read from the startup folder, the same path passed

@@ -520,6 +520,10 @@ Err:    MsgBox(My.Settings.Item("ERR_MAIL_" & My.Application.UIL).ToString, MsgB
                 dGrid.Rows.Add()
                 dGrid.Item(0, t).Value = packager.ARR_RASTER(0, k).ToString
                 dGrid.Item(0, t).ToolTipText = My.Settings.Item("TIP_RASTER_PREVIEW_" & My.Application.UIL).ToString
+                ' Columns 1 to 4 (width, height, DPI, pixel format) are the RasterPropertiesFlags.
+                For p As Int16 = 1 To 4
+                    dGrid.Item(p, t).Value = packager.GetRasterProp(packager.ARR_RASTER(0, k).ToString, p)
+                Next
                 t = t + 1
             End If
         Next

@@ -72,7 +72,7 @@ Partial Class frmWOR
         max_col_id = max_col_id + 1
         grdFields.Rows.Add()
         grdFields("Type", grdFields.RowCount - 1).Value = My.MySettings.Default("COL_TYPE_CHAR_" & My.Application.UIL).ToString
-        grdFields("FieldSize", grdFields.RowCount - 1).Value = 20
+        grdFields("FieldSize", grdFields.RowCount - 1).Value = "20"
         grdFields("Field", grdFields.RowCount - 1).Value = "FIELD_" & max_col_id
         grdFields("ColID", grdFields.RowCount - 1).Value = max_col_id
     End Sub
@@ -181,14 +181,14 @@ L0:
             Dim fieldSizeExp As New Regex("\D")
             fieldSizeMatch = fieldSizeExp.Match(grdFields.Item(2, e.RowIndex).Value.ToString)
             If fieldSizeMatch.Success Then
-                grdFields.Item(2, e.RowIndex).Value = 20
+                grdFields.Item(2, e.RowIndex).Value = "20"
                 Exit Sub
             End If
-            If grdFields.Item(2, e.RowIndex).Value = "" Then
-                grdFields.Item(2, e.RowIndex).Value = 20
+            If grdFields.Item(2, e.RowIndex).Value.ToString = "" Then
+                grdFields.Item(2, e.RowIndex).Value = "20"
             End If
             If CShort(grdFields.Item(2, e.RowIndex).Value) > 255 Or CShort(grdFields.Item(2, e.RowIndex).Value) < 1 Then
-                grdFields.Item(2, e.RowIndex).Value = 20
+                grdFields.Item(2, e.RowIndex).Value = "20"
             End If
         End If
 
