@@ -627,7 +627,7 @@ Friend Class MITable
         File.WriteAllLines(sTabPath, tab, Enc)
         Dim nRecord As Integer = 1 + Columns.Sum(Function(c) c.DatField().Value)
         Dim nHeader As Integer = 32 + 32 * Columns.Count + 1
-        Using dat As New BinaryWriter(File.Create(Path.ChangeExtension(sTabPath, ".dat")))
+        Using dat As New BinaryWriter(File.Create(OnDisk(Path.ChangeExtension(sTabPath, ".dat"))))
             dat.Write(CByte(3)) : dat.Write(New Byte() {CByte(Now.Year - 1900), CByte(Now.Month), CByte(Now.Day)})
             dat.Write(Rows.Count) : dat.Write(CShort(nHeader)) : dat.Write(CShort(nRecord)) : dat.Write(New Byte(19) {})
             For Each col As MIColumn In Columns
@@ -648,7 +648,7 @@ Friend Class MITable
             dat.Write(CByte(&H1A))
         End Using
         If Rows.Exists(Function(r) r.Obj IsNot Nothing) Then
-            File.WriteAllLines(Path.ChangeExtension(sTabPath, ".map"), Rows.ConvertAll(Function(r) If(r.Obj Is Nothing, "", r.Obj.Type & " " & r.Obj.X.ToString(Globalization.CultureInfo.InvariantCulture) & " " & r.Obj.Y.ToString(Globalization.CultureInfo.InvariantCulture))), Enc)
+            File.WriteAllLines(OnDisk(Path.ChangeExtension(sTabPath, ".map")), Rows.ConvertAll(Function(r) If(r.Obj Is Nothing, "", r.Obj.Type & " " & r.Obj.X.ToString(Globalization.CultureInfo.InvariantCulture) & " " & r.Obj.Y.ToString(Globalization.CultureInfo.InvariantCulture))), Enc)
         End If
     End Sub
 End Class

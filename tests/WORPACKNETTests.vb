@@ -165,9 +165,13 @@ Public Class WORPACKNETTests
         Assert.Equal({w.Wor, "city"}, {f.txtWORPath.Text, f.txtName.Text})
         f.txtWorNew.Text = sOut
         f.chkRenameDir.Checked = True
+        f.chkOpenFolder.Checked = True
         f.cmdPack.PerformClick()
-        ' The rename step lists the map folders; a double-click lists the layers of one.
+        ' The rename step lists the map folders with room for their new names; a double-click lists
+        ' the layers of one.
         Assert.True(f.frRenameDir.Visible)
+        Dim newNames As Rectangle = f.grdDir.RectangleToScreen(f.grdDir.GetColumnDisplayRectangle(1, True))
+        Assert.True(f.TableLayoutPanel1.RectangleToScreen(f.TableLayoutPanel1.ClientRectangle).Contains(newNames))
         Assert.Equal({"Roads_map", "CITIES_LOST_Map"}, f.grdDir.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
         Dim layers As String() = Nothing
         Using New ModalAnswers(Function(list)
@@ -185,10 +189,15 @@ Public Class WORPACKNETTests
         End Using
         ' The raster step lists the image found beside its table; it is kept in low quality.
         Assert.Equal(w.Dir & "\PHOTO.jpg", f.dGrid.Item(0, 0).Value)
+        Using photo As New Bitmap(w.Photo)
+            Assert.Equal({"64", "48", CStr(photo.HorizontalResolution), "Format24bppRgb"}, Enumerable.Range(1, 4).Select(Function(c) CStr(f.dGrid.Item(c, 0).Value)))
+        End Using
         f.dGrid.Item(6, 0).Value = True
         Using boxes As New ModalAnswers
             f.cmdPack.PerformClick()
             Assert.StartsWith(Setting("MSG_FINISH_PACK_UA"), boxes.Shown.First)
+            ' The package folder goes to the shell, whose process Windows alone can watch.
+            Assert.Equal(Setting("ERR_RUN_APP_UA") & "explorer.exe """ & sOut & """", boxes.Shown(1))
         End Using
         Dim wor() As String = File.ReadAllLines(Path.Combine(sOut, "city.WOR"), Text.Encoding.GetEncoding(1251))
         Assert.Contains("Open Table ""Дороги\ROADS"" As ROADS Interactive", wor)
@@ -241,8 +250,12 @@ Public Class WORPACKNETTests
         Assert.Equal({"2", "H07", "2"}, f.grdTableData.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
         f.cmdAddField.PerformClick()
         EndEdit(f, 0, 2, "2road")
-        EndEdit(f, 2, 2, "300")
+        ' An edit that ends on the program's own size keeps it; typed text falls back to it.
+        EndEdit(f, 2, 2, f.grdFields.Item(2, 2).Value)
+        Assert.True(TypeInto(f.grdFields, 2, 2, "300"))
         Assert.Equal({"_2road", "20"}, {f.grdFields.Item(0, 2).Value, CStr(f.grdFields.Item(2, 2).Value)})
+        Assert.True(TypeInto(f.grdFields, 2, 2, "12a"))
+        Assert.Equal("20", f.grdFields.Item(2, 2).Value)
         f.grdFields.CurrentCell = f.grdFields.Item(0, 2)
         f.cmdUp.PerformClick()
         f.cmdApplyFields.PerformClick()
@@ -345,7 +358,7 @@ Public Class WORPACKNETTests
 
     <Fact>
     Public Sub Batch_ChecksFolderAndWorkspaces_ThenPacksEachIntoItsOwnFolder()
-        Dim w As New Workspace
+        Dim w As New Workspace(bLost:=False)
         Dim sOut As String = NewFolder()
         Forms.frmBatch = Nothing
         Dim f As frmBatch = Forms.frmBatch
@@ -361,14 +374,30 @@ Public Class WORPACKNETTests
         f.grid.Item(1, 0).Value = w.Wor
         f.grid.Item(3, 0).Value = True
         f.grid.Item(4, 0).Value = True
+        ' Flat packages of copies of the workspace, one a raster choice; the rasters go to map folders.
+        Dim choices As String() = {"COPY", "LOWCOPY", "EMPTYCOPY"}
+        For i As Integer = 1 To 3
+            f.grid.Rows.Add()
+            f.grid.Item(1, i).Value = Path.Combine(w.Dir, choices(i - 1) & ".wor")
+            File.Copy(w.Wor, f.grid.Item(1, i).Value)
+            f.grid.Item(5, i).Value = Setting("BATCH_RASTER_" & choices(i - 1) & "_UA")
+        Next
         Using boxes As New ModalAnswers
             f.cmdBatchPack.PerformClick()
             Assert.StartsWith(Setting("ERR_RUN_APP_UA") & "notepad.exe ", boxes.Shown.Single)
         End Using
         Dim wor As String = File.ReadAllText(Path.Combine(sOut, "city_wor", "city.wor"), Text.Encoding.GetEncoding(1251))
         Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", wor)
-        Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "CITIES_LOST_Map", "CITIES.TAB")))
+        Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "CITIES_Map", "CITIES.TAB")))
         Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "support", "MAPINFOW.PEN")))
+        For Each sChoice As String In choices
+            Dim sImage As String = Path.Combine(sOut, sChoice & "_wor", "Roads_map", "PHOTO.jpg")
+            Assert.Equal(sChoice = "COPY", File.ReadAllBytes(sImage).SequenceEqual(File.ReadAllBytes(w.Photo)))
+            Using image As New Bitmap(sImage)
+                Assert.Equal(New Size(64, 48), image.Size)
+                Assert.Equal(sChoice = "EMPTYCOPY", Enumerable.Range(0, 64).All(Function(x) image.GetPixel(x, x \ 2).GetBrightness > 0.95))
+            End Using
+        Next
     End Sub
 
     ''' <summary>Puts the 7-Zip stand-in beside the program (the startup folder) or takes it away.</summary>
@@ -436,10 +465,16 @@ Public Class WORPACKNETTests
     <Fact>
     Public Sub CommandLine_PacksWithoutTheMainWindow()
         Dim w As New Workspace(bLost:=False)
+        ' A third map shows a raster whose image is named unlike its table.
+        Using bmp As New Bitmap(8, 6)
+            bmp.Save(Path.Combine(w.Dir, "img.png"), Imaging.ImageFormat.Png)
+        End Using
+        WriteRaster(w.Dir, "AERIAL", "img.png")
+        File.AppendAllLines(w.Wor, {"Open Table ""AERIAL"" As AERIAL Interactive", "Map From AERIAL"})
         Dim sOut As String = NewFolder()
         Dim sReport As String = Path.Combine(App.Info.DirectoryPath, "wor_pack.txt")
         File.Delete(sReport)
-        Dim args As String = """" & Path.Combine(App.Info.DirectoryPath, "WOR_PACK_NET.exe") & """ /online=1 /input=" & w.Wor & " /output=" & sOut & "/city.WOR /pen=1 /raster=1 /unmap=0"
+        Dim args As String = """" & Path.Combine(App.Info.DirectoryPath, "WOR_PACK_NET.exe") & """ /online=1 /input=" & w.Wor & " /output=" & sOut & "/city.WOR /pen=1 /raster=1 /unmap=0 /clearsel=1 /clearedit=1"
         Using run As Process = Process.Start(New ProcessStartInfo("mono", args) With {.UseShellExecute = False})
             ' The package and its report are complete when the finish message (which waits for a
             ' person) appears.
@@ -450,7 +485,10 @@ Public Class WORPACKNETTests
             Threading.Thread.Sleep(500)
             If Not run.HasExited Then run.Kill()
         End Using
-        Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", File.ReadAllText(Path.Combine(sOut, "city.WOR"), Text.Encoding.GetEncoding(1251)))
+        Dim wor() As String = File.ReadAllLines(Path.Combine(sOut, "city.WOR"), Text.Encoding.GetEncoding(1251))
+        Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", wor)
+        Assert.Contains("Set Map Window FrontWindow() Layer 1 Editable Off Selectable Off", wor)
+        Assert.True(File.ReadAllBytes(Path.Combine(w.Dir, "img.png")).SequenceEqual(File.ReadAllBytes(Path.Combine(sOut, "img.png"))))
         Assert.True(File.Exists(Path.Combine(sOut, "UNMAPPED", "NOTES.TAB")))
         Assert.True(File.Exists(Path.Combine(sOut, "support", "MAPINFOW.PEN")))
         Assert.Contains("Found reference to raster:" & w.Dir & "\PHOTO.jpg", File.ReadAllText(sReport, Text.Encoding.Default))

@@ -199,6 +199,7 @@ Public Class frmBatch
 
         'Nasimulujeme vstup uzivatela.
         Dim psSettings As Package.PackSettings 'Nastavenie packovania
+        Dim rasterMode As Package.RasterCopy
 
         ' Rows are processed in displayed order, which changes if column 1 has been sorted.
         For i As Int16 = 0 To grid.Rows.Count - 1 Step 1
@@ -221,17 +222,20 @@ Public Class frmBatch
             psSettings.PENCopy = grid.Item(3, i).Value
             psSettings.CreateTreeMap = grid.Item(4, i).Value
             ' Texts are matched against the localized strings, not indexes. The three copy choices
-            ' all give RasterCopy = True, since PackSettings carries only a Boolean. A text
-            ' matching none of the four leaves RasterCopy unchanged from the previous row.
+            ' all give RasterCopy = True, and rasterMode carries which one to CreateRaster. A text
+            ' matching none of the four leaves both unchanged from the previous row.
             Select Case grid.Item(5, i).Value
                 Case My.MySettings.Default.Item("BATCH_RASTER_NOCOPY_" & My.Application.UIL).ToString
                     psSettings.RasterCopy = False
                 Case My.MySettings.Default.Item("BATCH_RASTER_COPY_" & My.Application.UIL).ToString
                     psSettings.RasterCopy = True
+                    rasterMode = Package.RasterCopy.RASTER_COPY
                 Case My.MySettings.Default.Item("BATCH_RASTER_LOWCOPY_" & My.Application.UIL).ToString
                     psSettings.RasterCopy = True
+                    rasterMode = Package.RasterCopy.RASTER_LOW_COPY
                 Case My.MySettings.Default.Item("BATCH_RASTER_EMPTYCOPY_" & My.Application.UIL).ToString
                     psSettings.RasterCopy = True
+                    rasterMode = Package.RasterCopy.RASTER_COPY_EMPTY
             End Select
 
             'Spustenie pakovania
@@ -240,6 +244,10 @@ Public Class frmBatch
             packager.PackingWOR(psSettings)
             If psSettings.RasterCopy Then
                 packager.PrepCreateEmptyRaster()
+                ' Each raster found gets the row's choice; the last column of ARR_RASTER holds none.
+                For j As Short = 0 To packager.ARR_RASTER.Length / 2 - 2
+                    packager.ARR_RASTER(1, j) = rasterMode
+                Next
                 packager.CreateRaster(True)
             End If
             If psSettings.PENCopy Then

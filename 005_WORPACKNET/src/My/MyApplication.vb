@@ -89,10 +89,18 @@ Namespace My
                 ' Raster and PEN copies follow, and FinalizeWOR comes after all of them.
                 pkg = New Package
                 pkg.CreateLayersArray(My.Application.WOR_INPUT_PATH)
+                ' As in the wizard: the layer flags go into a temporary copy, which is packed.
+                pkg.SetLayerInfo(settings.ClearSelectable, settings.ClearEditable)
+                pkg.SaveTempWorkspace(My.Application.Info.DirectoryPath & "\temp.wor")
+                My.Application.WOR_INPUT_PATH = My.Application.Info.DirectoryPath & "\temp.wor"
                 pkg.MapSaver()
                 pkg.PackingWOR(settings)
                 If settings.RasterCopy Then
                     pkg.PrepCreateEmptyRaster()
+                    ' Every raster found is copied; the last column of ARR_RASTER holds none.
+                    For j As Short = 0 To pkg.ARR_RASTER.Length / 2 - 2
+                        pkg.ARR_RASTER(1, j) = Package.RasterCopy.RASTER_COPY
+                    Next
                     pkg.CreateRaster(True)
                 End If
                 If settings.PENCopy Then
