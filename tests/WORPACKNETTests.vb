@@ -347,13 +347,17 @@ Public Class WORPACKNETTests
             App.WOR_OUTPUT_DIR = NewFolder()
             pkg.ARR_RASTER(1, 0) = mode
             pkg.CreateRaster(False)
-            Dim sCopy As String = Path.Combine(App.WOR_OUTPUT_DIR, "PHOTO.jpg")
-            Assert.Equal(mode = Package.RasterCopy.RASTER_COPY, File.ReadAllBytes(sCopy).SequenceEqual(File.ReadAllBytes(w.Photo)))
-            Using copy As New Bitmap(sCopy)
-                Assert.Equal(New Size(64, 48), copy.Size)
-                Assert.Equal(mode = Package.RasterCopy.RASTER_COPY_EMPTY, Enumerable.Range(0, 64).All(Function(x) copy.GetPixel(x, x \ 2).GetBrightness > 0.95))
-            End Using
+            AssertPhotoCopy(w, Path.Combine(App.WOR_OUTPUT_DIR, "PHOTO.jpg"), mode = Package.RasterCopy.RASTER_COPY, mode = Package.RasterCopy.RASTER_COPY_EMPTY)
         Next
+    End Sub
+
+    ''' <summary>A packed copy of the workspace's photo: the same bytes or not, its size, white or not.</summary>
+    Private Sub AssertPhotoCopy(ByVal w As Workspace, ByVal sCopy As String, ByVal bSameBytes As Boolean, ByVal bWhite As Boolean)
+        Assert.Equal(bSameBytes, File.ReadAllBytes(sCopy).SequenceEqual(File.ReadAllBytes(w.Photo)))
+        Using copy As New Bitmap(sCopy)
+            Assert.Equal(New Size(64, 48), copy.Size)
+            Assert.Equal(bWhite, Enumerable.Range(0, 64).All(Function(x) copy.GetPixel(x, x \ 2).GetBrightness > 0.95))
+        End Using
     End Sub
 
     <Fact>
@@ -391,12 +395,7 @@ Public Class WORPACKNETTests
         Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "CITIES_Map", "CITIES.TAB")))
         Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "support", "MAPINFOW.PEN")))
         For Each sChoice As String In choices
-            Dim sImage As String = Path.Combine(sOut, sChoice & "_wor", "Roads_map", "PHOTO.jpg")
-            Assert.Equal(sChoice = "COPY", File.ReadAllBytes(sImage).SequenceEqual(File.ReadAllBytes(w.Photo)))
-            Using image As New Bitmap(sImage)
-                Assert.Equal(New Size(64, 48), image.Size)
-                Assert.Equal(sChoice = "EMPTYCOPY", Enumerable.Range(0, 64).All(Function(x) image.GetPixel(x, x \ 2).GetBrightness > 0.95))
-            End Using
+            AssertPhotoCopy(w, Path.Combine(sOut, sChoice & "_wor", "Roads_map", "PHOTO.jpg"), sChoice = "COPY", sChoice = "EMPTYCOPY")
         Next
     End Sub
 
