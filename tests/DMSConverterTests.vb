@@ -12,6 +12,9 @@ Public Class DMSConverterTests
         Assert.Contains("Create Table ""_1points""", File.ReadAllText(sLog))
         Dim rows As List(Of String()) = ReadRows(Path.Combine(sDir, "1points.TAB"))
         Assert.Equal({"P1", "P2"}, rows.Select(Function(r) r(0)))
+        ' Columns: ID, latitude D M S, longitude D M S, latitude and longitude in degrees.
+        Assert.Equal({"P2", "49", "50", "24", "24", "1", "48"}, rows(1).Take(7))
+        Assert.Equal({"49.84", "24.03"}, rows(1).Skip(7))
         Assert.Contains("30.26", rows(0))
         Assert.Equal({"Point 30.34 50.5", "Point 24.03 49.84"}, File.ReadAllLines(Path.Combine(sDir, "1points.map")))
         Assert.Contains("Set map layer 1 Label Duplicates Off Overlap Off Visibility On Position Right Offset 2 Line None Font (""Arial"",1,8,0)", File.ReadAllText(sLog))

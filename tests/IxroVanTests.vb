@@ -5,6 +5,7 @@ Public Class IxroVanTests
         g.Columns.Add("c2", "Код")
         g.Rows.Add("Київ", "")
         g.Rows.Add("Львів", "2")
+        g.Rows.Add("Одеса", Nothing)
         Return g
     End Function
 
@@ -17,7 +18,7 @@ Public Class IxroVanTests
         Assert.Contains("div{font-size: 8pt; color: #666666}</style>", sHTML)
         Assert.Contains("<h2 align=center>Cities</h2>", sHTML)
         Assert.Contains("<tr><td><strong>Назва</strong></td><td><strong>Код</strong></td></tr>", sHTML)
-        Assert.Contains("<tr><td>Київ</td><td>&nbsp;</td></tr><tr><td>Львів</td><td>2</td></tr>", sHTML)
+        Assert.Contains("<tr><td>Київ</td><td>&nbsp;</td></tr><tr><td>Львів</td><td>2</td></tr><tr><td>Одеса</td><td>&nbsp;</td></tr>", sHTML)
     End Sub
 
     <Fact>
@@ -25,7 +26,7 @@ Public Class IxroVanTests
         Dim sFile As String = IO.Path.Combine(NewFolder(), "cities.xls")
         IO.File.WriteAllText(sFile, "old")
         Call New IxroVan.IxroVan().XLSExport(sFile, "Sheet", "Cities", Grid())
-        Assert.Equal({vbTab, "Назва" & vbTab & "Код", "Київ" & vbTab, "Львів" & vbTab & "2"}, IO.File.ReadAllLines(sFile))
+        Assert.Equal({vbTab, "Назва" & vbTab & "Код", "Київ" & vbTab, "Львів" & vbTab & "2", "Одеса" & vbTab}, IO.File.ReadAllLines(sFile))
     End Sub
 
     <Fact>

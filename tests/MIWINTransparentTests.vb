@@ -49,6 +49,15 @@ Public Class MIWINTransparentTests
             f.cmdBrowseTAB.PerformClick()
         End Using
         Assert.Equal(sTab, f.txtTAB.Text)
+        ' A cancelled browse shows no message and leaves both boxes as they were.
+        Using boxes As New ModalAnswers(DialogResult.Cancel)
+            f.cmdBrowseTAB.PerformClick()
+            f.optWOR.Checked = True
+            f.cmdBrowseWOR.PerformClick()
+            Assert.Equal({"Відкрити TAB-файл", "Відкрити робочий набір"}, boxes.Shown)
+        End Using
+        Assert.Equal({sTab, ""}, {f.txtTAB.Text, f.txtWOR.Text})
+        f.optTAB.Checked = True
         Using boxes As New ModalAnswers
             f.cmdOpen.PerformClick()
             Assert.StartsWith("Помилка ", boxes.Shown.Single)

@@ -149,6 +149,13 @@ Public Class WelvoTiaTests
             f.SaveToolStripButton.PerformClick()
         End Using
         Assert.Equal("1", IniFile.sGetINI(sFile, "GENERAL", "Count", ""))
+        ' A file moved away meanwhile is written again without a question.
+        File.Delete(sFile)
+        Using boxes As New ModalAnswers
+            f.SaveToolStripButton.PerformClick()
+            Assert.Empty(boxes.Shown)
+        End Using
+        Assert.Equal("1", IniFile.sGetINI(sFile, "GENERAL", "Count", ""))
     End Sub
 
     <Fact>

@@ -44,86 +44,88 @@ Public Class IxroVan
         End If
 
         objE = CreateObject("Excel.Application")
-        i_Col_Count = grid.Columns.Count
-        i_Row_Count = grid.Rows.Count
+        Try
+            i_Col_Count = grid.Columns.Count
+            i_Row_Count = grid.Rows.Count
 
 
-        ' Setting this before Workbooks.Add gives a single sheet, which becomes ActiveSheet and is
-        ' renamed.
-        objE.SheetsInNewWorkbook = 1
-        objE.Workbooks.Add()
-        objE.ActiveSheet.Name = sListName
+            ' Setting this before Workbooks.Add gives a single sheet, which becomes ActiveSheet and is
+            ' renamed.
+            objE.SheetsInNewWorkbook = 1
+            objE.Workbooks.Add()
+            objE.ActiveSheet.Name = sListName
 
-        For iCol = 1 To i_Col_Count
-            objE.Cells(1, iCol) = grid.Columns(iCol - 1).HeaderText
-        Next
-
-
-        ' With no rows, only the header row is written. Autofit, borders and the row insert are
-        ' all skipped.
-        If i_Row_Count > 0 Then
-            For iRow = 0 To i_Row_Count - 1
-                For iCol = 0 To i_Col_Count - 1
-                    ' Grid indexes are zero-based and Excel cells are one-based. Data starts at
-                    ' sheet row 2, below the headers.
-                    objE.Cells(iRow + 2, iCol + 1) = grid.Item(iCol, iRow).Value.ToString
-                Next
+            For iCol = 1 To i_Col_Count
+                objE.Cells(1, iCol) = grid.Columns(iCol - 1).HeaderText
             Next
-            objE.Cells.Select()
-            objE.Cells.EntireColumn.AutoFit()
-            ' Row 1 holds headers, so the last data cell is at row count + 1. For example, 3 rows
-            ' and 4 columns give "$D$4", then "D4", then the range "A1:D4".
-            sSummRange = CStr(objE.Cells(i_Row_Count + 1, i_Col_Count).Address)
-            sSummRange = Replace(sSummRange, "$", "")
-
-            ' Применяем границу области суммы
-            sSummRange = "A1:" & sSummRange
-            objE.Range(sSummRange & "").Select()
-            ' Borders 5 and 6 are the diagonals (xlDiagonalDown, xlDiagonalUp). Clearing them
-            ' leaves only edges and inside lines. Borders 7, 8 and 9 are the left, top and bottom
-            ' edges.
-            objE.Selection.Borders(5).LineStyle = xlNone
-            objE.Selection.Borders(6).LineStyle = xlNone
-
-            objE.Selection.Borders(7).LineStyle = xlContinuous
-            objE.Selection.Borders(7).Weight = xlThin
-            objE.Selection.Borders(7).ColorIndex = xlAutomatic
-
-            objE.Selection.Borders(8).LineStyle = xlContinuous
-            objE.Selection.Borders(8).Weight = xlThin
-            objE.Selection.Borders(8).ColorIndex = xlAutomatic
-
-            objE.Selection.Borders(9).LineStyle = xlContinuous
-            objE.Selection.Borders(9).Weight = xlThin
-
-            objE.Selection.Borders(9).ColorIndex = xlAutomatic
-
-            objE.Selection.Borders(xlEdgeRight).LineStyle = xlContinuous
-            objE.Selection.Borders(xlEdgeRight).Weight = xlThin
-            objE.Selection.Borders(xlEdgeRight).ColorIndex = xlAutomatic
-
-            objE.Selection.Borders(xlInsideVertical).LineStyle = xlContinuous
-            objE.Selection.Borders(xlInsideVertical).Weight = xlThin
-
-            objE.Selection.Borders(xlInsideVertical).ColorIndex = xlAutomatic
-
-            objE.Selection.Borders(xlInsideHorizontal).LineStyle = xlContinuous
-            objE.Selection.Borders(xlInsideHorizontal).Weight = xlThin
 
 
-            objE.Selection.Borders(xlInsideHorizontal).ColorIndex = xlAutomatic
-            ' The blank row is inserted after the borders are drawn, so it pushes the bordered
-            ' table down to start at row 2 and leaves row 1 empty.
-            objE.Rows("1:1").Select()
-            objE.Selection.Insert(Shift:=xlDown)
+            ' With no rows, only the header row is written. Autofit, borders and the row insert are
+            ' all skipped.
+            If i_Row_Count > 0 Then
+                For iRow = 0 To i_Row_Count - 1
+                    For iCol = 0 To i_Col_Count - 1
+                        ' Grid indexes are zero-based and Excel cells are one-based. Data starts at
+                        ' sheet row 2, below the headers.
+                        objE.Cells(iRow + 2, iCol + 1) = CStr(grid.Item(iCol, iRow).Value)
+                    Next
+                Next
+                objE.Cells.Select()
+                objE.Cells.EntireColumn.AutoFit()
+                ' Row 1 holds headers, so the last data cell is at row count + 1. For example, 3 rows
+                ' and 4 columns give "$D$4", then "D4", then the range "A1:D4".
+                sSummRange = CStr(objE.Cells(i_Row_Count + 1, i_Col_Count).Address)
+                sSummRange = Replace(sSummRange, "$", "")
 
-        End If
+                ' Применяем границу области суммы
+                sSummRange = "A1:" & sSummRange
+                objE.Range(sSummRange & "").Select()
+                ' Borders 5 and 6 are the diagonals (xlDiagonalDown, xlDiagonalUp). Clearing them
+                ' leaves only edges and inside lines. Borders 7, 8 and 9 are the left, top and bottom
+                ' edges.
+                objE.Selection.Borders(5).LineStyle = xlNone
+                objE.Selection.Borders(6).LineStyle = xlNone
 
-        objE.ActiveWorkbook.SaveAs(sFile)
+                objE.Selection.Borders(7).LineStyle = xlContinuous
+                objE.Selection.Borders(7).Weight = xlThin
+                objE.Selection.Borders(7).ColorIndex = xlAutomatic
 
-        objE.Quit()
+                objE.Selection.Borders(8).LineStyle = xlContinuous
+                objE.Selection.Borders(8).Weight = xlThin
+                objE.Selection.Borders(8).ColorIndex = xlAutomatic
 
-        objE = Nothing
+                objE.Selection.Borders(9).LineStyle = xlContinuous
+                objE.Selection.Borders(9).Weight = xlThin
+
+                objE.Selection.Borders(9).ColorIndex = xlAutomatic
+
+                objE.Selection.Borders(xlEdgeRight).LineStyle = xlContinuous
+                objE.Selection.Borders(xlEdgeRight).Weight = xlThin
+                objE.Selection.Borders(xlEdgeRight).ColorIndex = xlAutomatic
+
+                objE.Selection.Borders(xlInsideVertical).LineStyle = xlContinuous
+                objE.Selection.Borders(xlInsideVertical).Weight = xlThin
+
+                objE.Selection.Borders(xlInsideVertical).ColorIndex = xlAutomatic
+
+                objE.Selection.Borders(xlInsideHorizontal).LineStyle = xlContinuous
+                objE.Selection.Borders(xlInsideHorizontal).Weight = xlThin
+
+
+                objE.Selection.Borders(xlInsideHorizontal).ColorIndex = xlAutomatic
+                ' The blank row is inserted after the borders are drawn, so it pushes the bordered
+                ' table down to start at row 2 and leaves row 1 empty.
+                objE.Rows("1:1").Select()
+                objE.Selection.Insert(Shift:=xlDown)
+
+            End If
+
+            objE.ActiveWorkbook.SaveAs(sFile)
+        Finally
+            ' Excel is closed even when a step above fails, so no hidden Excel is left running.
+            objE.Quit()
+            objE = Nothing
+        End Try
 
     End Sub
 
@@ -162,10 +164,10 @@ Public Class IxroVan
     Public Sub HTMLExport(ByVal sFile As String, ByVal sTitle As String, ByVal sName As String, ByVal grid As DataGridView)
 
         Dim sHTML As New Text.StringBuilder
-        Dim i_Col As Short
-        Dim i_Row As Short
-        Dim i_Col_Count As Short
-        Dim i_Row_Count As Short
+        Dim i_Col As Integer
+        Dim i_Row As Integer
+        Dim i_Col_Count As Integer
+        Dim i_Row_Count As Integer
         Dim sCurText As String
         Dim stream_obj As IO.StreamWriter
         Dim e_enc As Text.Encoding
@@ -196,7 +198,7 @@ Public Class IxroVan
                 sHTML.Append("<tr>")
 
                 For i_Col = 0 To i_Col_Count - 1
-                    sCurText = .Item(i_Col, i_Row).Value.ToString
+                    sCurText = CStr(.Item(i_Col, i_Row).Value)
 
                     ' An empty cell gets a non-breaking space so the browser still draws it.
                     If sCurText = "" Then

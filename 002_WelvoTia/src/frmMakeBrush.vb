@@ -322,6 +322,10 @@ P:
                 ' Back is stored as whatever the checkbox cell held, and CBool turns it back into
                 ' a Boolean on load.
                 .Item(6, i - 1).Value = CBool(IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Back", "0"))
+                ' The background colours can be edited only when the loaded row has a background.
+                .Item(7, i - 1).ReadOnly = Not .Item(6, i - 1).Value
+                .Item(8, i - 1).ReadOnly = Not .Item(6, i - 1).Value
+                .Item(9, i - 1).ReadOnly = Not .Item(6, i - 1).Value
                 .Item(7, i - 1).Value = IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Back_R", "0")
                 .Item(8, i - 1).Value = IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Back_G", "0")
                 .Item(9, i - 1).Value = IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Back_B", "0")
@@ -350,7 +354,8 @@ P:
         'Збереження. Перед тим - якщо файл не має імени, слід взяти його у сейчвеб.
         On Error GoTo P
 
-        Dim i As Short
+        ' Without a file on disk there is nothing to ask about, and the file is written at once.
+        Dim i As Short = vbOK
         If sFile = "" Then
             With dlgSave
                 .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments

@@ -98,12 +98,12 @@ L0:
         CurLAT = LAT_D + (LAT_M / 60) + (LAT_S / 3600)
         If Not Replace Then
             ' Doubling quotes keeps the ID inside the string literal.
-            cmd = "INSERT INTO " + MI_Table_Name + " VALUES(""" + Strings.Replace(ID, """", """""") + """," 'LON_D,LON_M,LON_S,LAT_D,LAT_M,LAT_S,LON,LAT)"
+            cmd = "INSERT INTO " + MI_Table_Name + " VALUES(""" + Strings.Replace(ID, """", """""") + """," 'LAT_D,LAT_M,LAT_S,LON_D,LON_M,LON_S,LAT,LON)"
             ' ToString follows the current culture, and commas are swapped for dots so MapBasic
             ' reads the decimals.
-            cmd = cmd & LON_D & "," & LON_M & "," & LON_S.ToString.Replace(",", ".") & ","
             cmd = cmd & LAT_D & "," & LAT_M & "," & LAT_S.ToString.Replace(",", ".") & ","
-            cmd = cmd + CurLON.ToString.Replace(",", ".") + "," + CurLAT.ToString.Replace(",", ".") + ")"
+            cmd = cmd & LON_D & "," & LON_M & "," & LON_S.ToString.Replace(",", ".") & ","
+            cmd = cmd + CurLAT.ToString.Replace(",", ".") + "," + CurLON.ToString.Replace(",", ".") + ")"
             MI.Do(cmd)
             ' The row count is taken as the RowID of the row just inserted. Being Short, it
             ' overflows past 32767 rows.

@@ -15,7 +15,7 @@ Friend Class frmMain
             .Title = "Відкрити TAB-файл"
 
             .CheckFileExists = True
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
 
             If Not FileIO.FileSystem.FileExists(.FileName) Then
                 MsgBox("Вказаного файлу не існує!", MsgBoxStyle.Exclamation)
@@ -35,7 +35,7 @@ Friend Class frmMain
             .Title = "Відкрити робочий набір"
 
             .CheckFileExists = True
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
 
             If Not FileIO.FileSystem.FileExists(.FileName) Then
                 MsgBox("Вказаного файлу не існує!", MsgBoxStyle.Exclamation)
