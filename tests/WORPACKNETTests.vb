@@ -249,20 +249,26 @@ Public Class WORPACKNETTests
         Assert.Equal({"RowID", "NAME", "LANES"}, f.grdTableData.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
         Assert.Equal({"2", "H07", "2"}, f.grdTableData.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
         f.cmdAddField.PerformClick()
-        EndEdit(f, 0, 2, "2road")
+        EndEdit(f, 0, 2, "2 road")
         ' An edit that ends on the program's own size keeps it; typed text falls back to it.
         EndEdit(f, 2, 2, f.grdFields.Item(2, 2).Value)
         Assert.True(TypeInto(f.grdFields, 2, 2, "300"))
-        Assert.Equal({"_2road", "20"}, {f.grdFields.Item(0, 2).Value, CStr(f.grdFields.Item(2, 2).Value)})
-        Assert.True(TypeInto(f.grdFields, 2, 2, "12a"))
-        Assert.Equal("20", f.grdFields.Item(2, 2).Value)
+        Assert.Equal({"_2 road", "20"}, {f.grdFields.Item(0, 2).Value, CStr(f.grdFields.Item(2, 2).Value)})
+        For Each sSize As String In {"12a", "40000"}
+            Assert.True(TypeInto(f.grdFields, 2, 2, sSize))
+            Assert.Equal("20", f.grdFields.Item(2, 2).Value)
+        Next
+        ' A field renamed and given another type in one edit.
+        EndEdit(f, 0, 1, "LANE")
+        f.grdFields.Item(1, 1).Value = Setting("COL_TYPE_INT_UA")
         f.grdFields.CurrentCell = f.grdFields.Item(0, 2)
         f.cmdUp.PerformClick()
         f.cmdApplyFields.PerformClick()
         Using New ModalAnswers
             f.cmdPack.PerformClick()
         End Using
-        Assert.Equal({"NAME", "_2road", "LANES"}, ReadColumns(Path.Combine(sOut, "ROADS.TAB")))
+        Assert.Equal({"NAME", "_2_road", "LANE"}, ReadColumns(Path.Combine(sOut, "ROADS.TAB")))
+        Assert.Contains("LANE Integer", File.ReadAllText(Path.Combine(sOut, "ROADS.TAB")))
         Assert.Equal({"M06", "", "4"}, ReadRows(Path.Combine(sOut, "ROADS.TAB"))(0))
         Dim sLog As String = File.ReadAllText(Environment.GetEnvironmentVariable("MAPINFO_STANDIN_LOG"))
         Assert.Contains("Run Application """ & sOut & "\city.WOR""", sLog)
@@ -386,6 +392,9 @@ Public Class WORPACKNETTests
             File.Copy(w.Wor, f.grid.Item(1, i).Value)
             f.grid.Item(5, i).Value = Setting("BATCH_RASTER_" & choices(i - 1) & "_UA")
         Next
+        ' A workspace of the same file name from another folder.
+        f.grid.Rows.Add()
+        f.grid.Item(1, 4).Value = New Workspace(bLost:=False).Wor
         Using boxes As New ModalAnswers
             f.cmdBatchPack.PerformClick()
             Assert.StartsWith(Setting("ERR_RUN_APP_UA") & "notepad.exe ", boxes.Shown.Single)
@@ -394,6 +403,7 @@ Public Class WORPACKNETTests
         Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", wor)
         Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "CITIES_Map", "CITIES.TAB")))
         Assert.True(File.Exists(Path.Combine(sOut, "city_wor", "support", "MAPINFOW.PEN")))
+        Assert.True(File.Exists(Path.Combine(sOut, "city_wor_4", "city.wor")))
         For Each sChoice As String In choices
             AssertPhotoCopy(w, Path.Combine(sOut, sChoice & "_wor", "Roads_map", "PHOTO.jpg"), sChoice = "COPY", sChoice = "EMPTYCOPY")
         Next
@@ -427,17 +437,19 @@ Public Class WORPACKNETTests
             f.optMax.Checked = True
             f.optSFX.Checked = bSFX
             f.chk7Z_SetPassword.Checked = True
-            f.masktxt7Z_Password.Text = "secret1"
-            f.masktxt7Z_CheckPassword.Text = "secret1"
+            f.masktxt7Z_Password.Text = "secret 1"
+            f.masktxt7Z_CheckPassword.Text = "secret 1"
             Using boxes As New ModalAnswers
                 f.cmdPack.PerformClick()
                 Assert.StartsWith(Setting("ERR_RUN_APP_UA") & App.Info.DirectoryPath & "\7z\7z.exe -mx7 " & If(bSFX, "-sfx7z.sfx ", "") & "a """ & sOut & "\city." & If(bSFX, "exe", "zip"), boxes.Shown.First)
             End Using
             Dim sArchive As String = Path.Combine(sOut, If(bSFX, "city.exe", "city.zip"))
-            Dim list As Process = Process.Start(New ProcessStartInfo(Path.Combine(App.Info.DirectoryPath, "7z", "7z.exe"), "l -slt -psecret1 """ & sArchive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim list As Process = Process.Start(New ProcessStartInfo(Path.Combine(App.Info.DirectoryPath, "7z", "7z.exe"), "l -slt ""-psecret 1"" """ & sArchive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim sList As String = list.StandardOutput.ReadToEnd()
             Assert.Contains("Path = city.WOR", sList)
             Assert.Contains("Encrypted = +", sList)
+            Dim check As Process = Process.Start(New ProcessStartInfo(Path.Combine(App.Info.DirectoryPath, "7z", "7z.exe"), "t ""-psecret 1"" """ & sArchive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Assert.Contains("Everything is Ok", check.StandardOutput.ReadToEnd())
             Assert.Empty(Directory.GetFiles(Path.Combine(Application.StartupPath, "temp"), "*", SearchOption.AllDirectories))
         Next
     End Sub

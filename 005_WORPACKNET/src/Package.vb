@@ -109,8 +109,9 @@ Partial Public Class Package
 #End Region
 
 #Region "API"
-    Private Declare Function OpenProcess Lib "kernel32" (ByVal dwDesiredAccess As Long, ByVal bInheritHandle As Long, ByVal dwProcessId As Long) As Long
-    Private Declare Function GetExitCodeProcess Lib "kernel32" (ByVal hProcess As Long, ByVal lpExitCode As Long) As Long
+    Private Declare Function OpenProcess Lib "kernel32" (ByVal dwDesiredAccess As Integer, ByVal bInheritHandle As Integer, ByVal dwProcessId As Integer) As IntPtr
+    Private Declare Function GetExitCodeProcess Lib "kernel32" (ByVal hProcess As IntPtr, ByRef lpExitCode As Integer) As Integer
+    Private Declare Function CloseHandle Lib "kernel32" (ByVal hObject As IntPtr) As Integer
 #End Region
 
 #Region "Структуры и перечисления"
@@ -425,8 +426,8 @@ ERR_CreateLayerArray:
             status.prBarFont.Maximum = NumRow - 1
             status.lblStatusFont.Text = ""
             Windows.Forms.Application.DoEvents()
-            ' Only selections with two or more rows are scanned.
-            If NumRow > 1 Then
+            ' Only selections with one or more rows are scanned.
+            If NumRow > 0 Then
                 .Do("Fetch First From Selection")
                 For Rownum = 1 To CDbl(NumRow)
                     ' Rows are walked with a cursor: Fetch First before the loop and Fetch Next at
@@ -534,6 +535,7 @@ ERR_CreateLayerArray:
         myEncoderParameter = New EncoderParameter(myEncoder, 1)
         myEncoderParameters.Param(0) = myEncoderParameter
         myBitMap.Save(Path.GetFullPath(sOutputPath), myImageCodecInfo, myEncoderParameters)
+        myBitMap.Dispose()
     End Sub
 
     '''<summary>
@@ -578,6 +580,7 @@ ERR_CreateLayerArray:
                 Next
             Next
             bm.Save(Path.GetFullPath(sOutputPath), format)
+            bm.Dispose()
         Catch err As System.ArgumentException
         End Try
     End Sub
@@ -604,6 +607,8 @@ ERR_CreateLayerArray:
             ' below returns.
             myPos = InStr(TxtString, "  File", CompareMethod.Binary)
             If myPos <> 0 Then
+                ' Every branch below returns, so the file is closed here.
+                reader.Close()
                 'Сохраняем путь изображения, с отбрезаным мусором в строке
                 addPath = Microsoft.VisualBasic.Mid(TxtString, Positive("9"), Microsoft.VisualBasic.Len(TxtString) - 9)
                 ' UNKNOWN_RASTER keeps the referenced path even when the file is missing or has an
@@ -686,7 +691,7 @@ ERR_CreateLayerArray:
         If nFlags = nFlags.rasterPixelFormat Then
             GetRasterProp = myBitMap.PixelFormat.ToString
         End If
-        myBitMap = Nothing
+        myBitMap.Dispose()
     End Function
 
     '''<summary>
@@ -1017,8 +1022,8 @@ ERR_PackingWOR:
         Dim MyApp As String = ProgramName
         Dim MyHWND As Long
         MyHWND = Shell(MyApp, vbNormalFocus, WaitFor)
-        Dim MyProcessHandle As Long
-        Dim ExitCode As Long
+        Dim MyProcessHandle As IntPtr
+        Dim ExitCode As Integer
         On Error Resume Next
         ' The value Shell returns is used as the process ID. The loop below polls until the exit
         ' code is no longer 259 and calls DoEvents each round so the forms keep repainting.
@@ -1030,6 +1035,7 @@ ERR_PackingWOR:
                 GetExitCodeProcess(MyProcessHandle, ExitCode)
                 Windows.Forms.Application.DoEvents()
             Loop While ExitCode = 259
+            CloseHandle(MyProcessHandle)
         End If
     End Sub
 
@@ -1313,7 +1319,7 @@ ERR_PackingWOR:
                     End If
                     ' The statements were built against the table's alias. They are redirected to
                     ' REBUILD_TABLE, so the table open under the alias is not altered.
-                    strIndex = sLine.Replace(sTable, "REBUILD_TABLE").Trim
+                    strIndex = sLine.Replace(" " & sTable & " (", " REBUILD_TABLE (").Trim
                     If strIndex <> "" Then
                         MI.Do(strIndex)
                         status.ShowStatus(My.Settings("STATUS_CHANGE_STRUCTURE_" & My.Application.UIL).ToString & sLine, False, 0)
@@ -1491,18 +1497,18 @@ ERR_PackingWOR:
                     If ARR_FIELDS(7, j) <> GetColumnType(sColumnType) Then
                         Select Case GetColumnType(sColumnType)
                             Case COL_TYPE.COL_TYPE_CHAR
-                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & ARR_FIELDS(6, j).ToString & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_CHAR) & "))")
+                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_CHAR) & "))")
                             Case COL_TYPE.COL_TYPE_DECIMAL
-                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & ARR_FIELDS(6, j).ToString & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_DECIMAL) & ",16))")
+                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_DECIMAL) & ",16))")
                             Case Else
-                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & ARR_FIELDS(6, j).ToString & " " & GetColumnTypeStr(sColumnType) & ")")
+                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) & " " & GetColumnTypeStr(sColumnType) & ")")
                         End Select
                     End If
                 End If
             Next j
         Next i
         For i = 0 To grdFields.RowCount - 1
-            TreeFields = TreeFields + "," + grdFields(0, i).Value.ToString
+            TreeFields = TreeFields + "," + Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase)
         Next i
         TreeFields = TreeFields.Substring(1)
         InstructionExpression.AppendLine("Alter Table " & sTableName & " (Order " & TreeFields & ")")

@@ -81,8 +81,9 @@ Public Function GetKeyValue(ByRef KeyRoot As Integer, ByRef KeyName As String, _
   Dim sKeyVal As String
 
 'Open RegKey under KeyRoot {HKEY_LOCAL_MACHINE...}
+' Reading a value needs only query access, which a user without administrator rights has.
 lRegResult = RegOpenKeyEx(KeyRoot, KeyName, 0, _
- CInt(KEY_ALL_ACCESS), hKey)
+ KEY_QUERY_VALUE, hKey)
 
 If lRegResult = ERROR_SUCCESS Then
 
@@ -174,6 +175,8 @@ Public Function GetSystemFolderPath(ByVal HWND As Integer, ByVal Id As Short, By
       If (tlen > 0) Then sfPath = Left(sSpacePath, tlen)
       GetSystemFolderPath = CInt(True)
     End If
+    ' The item ID list is allocated by the shell for the caller, who frees it.
+    System.Runtime.InteropServices.Marshal.FreeCoTaskMem(New IntPtr(tPIDL))
   End If
 End Function
 

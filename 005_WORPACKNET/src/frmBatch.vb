@@ -13,9 +13,8 @@ Public Class frmBatch
                 ' A click on the header row gives RowIndex -1 and must not open the dialog.
                 If e.RowIndex < 0 Then Exit Sub
                 With cdlOpen
-                    ' Whatever FileName holds after the dialog closes is written into column 1.
-                    .ShowDialog(Me)
-                    grid.Item(1, e.RowIndex).Value = .FileName
+                    ' The chosen file is written into column 1; a cancelled dialog changes nothing.
+                    If .ShowDialog(Me) = DialogResult.OK Then grid.Item(1, e.RowIndex).Value = .FileName
                 End With
         End Select
     End Sub
@@ -200,6 +199,7 @@ Public Class frmBatch
         'Nasimulujeme vstup uzivatela.
         Dim psSettings As Package.PackSettings 'Nastavenie packovania
         Dim rasterMode As Package.RasterCopy
+        Dim usedDirs As New List(Of String)
 
         ' Rows are processed in displayed order, which changes if column 1 has been sorted.
         For i As Int16 = 0 To grid.Rows.Count - 1 Step 1
@@ -209,11 +209,13 @@ Public Class frmBatch
             My.Application.WOR_INPUT_PATH = grid.Item(1, i).Value
             ' Folder name plus file name with dots changed to underscores. For "D:\out\" and
             ' "C:\maps\city.wor" this gives "D:\out\city_wor", and 451 then gives
-            ' "D:\out\city_wor\city.wor". Two workspaces with the same file name from different
-            ' folders share one output folder. txtBatchPath must end with a backslash, which the
-            ' browse button adds.
+            ' "D:\out\city_wor\city.wor". A later workspace with the same file name gets its row
+            ' number as well ("D:\out\city_wor_3"), so it keeps its own folder. txtBatchPath must
+            ' end with a backslash, which the browse button adds.
             My.Application.WOR_OUTPUT_DIR = txtBatchPath.Text & _
                                             Replace(FileIO.FileSystem.GetFileInfo(grid.Item(1, i).Value).Name, ".", "_")
+            If usedDirs.Contains(My.Application.WOR_OUTPUT_DIR.ToLower) Then My.Application.WOR_OUTPUT_DIR = My.Application.WOR_OUTPUT_DIR & "_" & i
+            usedDirs.Add(My.Application.WOR_OUTPUT_DIR.ToLower)
             My.Application.WOR_OUTPUT_PATH = My.Application.WOR_OUTPUT_DIR & "\" & FileIO.FileSystem.GetFileInfo(grid.Item(1, i).Value).Name
             psSettings.OpenWOR = False
             psSettings.OpenWORFolder = False
@@ -259,7 +261,15 @@ Public Class frmBatch
                 End If
                 packager.SavePEN(My.Application.WOR_OUTPUT_DIR & "\support\")
             End If
+            ' The steps above pass over their own errors. A workspace that cannot be written is
+            ' shown and kept in the report, and later rows still run.
+            Err.Clear()
             packager.FinalizeWOR()
+            If Err.Number <> 0 Then
+                MsgBox("Error " & Err.Number & ": " & Err.Description & vbCrLf & My.Application.WOR_INPUT_PATH, MsgBoxStyle.Critical)
+                My.Application.WOR_LOG_TEXT = My.Application.WOR_LOG_TEXT & vbCrLf & "Error " & Err.Number & ": " & Err.Description & ", " & My.Application.WOR_INPUT_PATH
+                Err.Clear()
+            End If
 
         Next
 

@@ -134,8 +134,8 @@ On Error GoTo ShowError
             ' ARR_LAYERS_INFO has eight rows per layer. Row 0 is the name, row 1 the table
             ' type and row 2 the folder, so Length / 8 is the layer count.
             For i = 0 To (packager.ARR_LAYERS_INFO.Length / 8) - 1
-                ' On Error Resume Next stays in effect for the rest of this procedure. From
-                ' here on, errors in later steps are skipped instead of reaching ShowError.
+                ' On Error Resume Next stays in effect to the end of this step: a blank new name
+                ' fails its check and keeps the original name.
                 On Error Resume Next
                 For j = 0 To grdDir.RowCount - 1
                     ' The layer folder is compared in the same sanitized form used for the
@@ -163,6 +163,7 @@ On Error GoTo ShowError
                 End If
             Next i
             nStep = 4
+            On Error GoTo ShowError
         End If
         If nStep = 4 Then
             If chkStructure.Checked Then
@@ -301,6 +302,7 @@ On Error GoTo ShowError
                 Next i
             End If
             nStep = 6
+            On Error GoTo ShowError
         End If
         If nStep = 6 Then
             frStep0.Visible = True
@@ -424,7 +426,7 @@ On Error GoTo ShowError
                 ' without -p.
                 If masktxt7Z_CheckPassword.TextLength >= 4 Then
                     i_passwd = masktxt7Z_CheckPassword.Text
-                    architectCMD = architectCMD & " -p" & i_passwd
+                    architectCMD = architectCMD & " -p" & Chr(34) & i_passwd & Chr(34)
                 End If
             End If
             Call packager.RunProcess(My.Application.Info.DirectoryPath & "\7z\7z.exe" & architectCMD, True)
@@ -461,11 +463,12 @@ On Error GoTo ShowError
         If nStep = 10 Then
             packager.WriteLOG(Application.StartupPath)
             MsgBox(My.Settings.Item("MSG_FINISH_PACK_" & My.Application.UIL).ToString & Format(Now(), "G"), MsgBoxStyle.Information)
-            If chkOpenWOR.Checked Then
+            ' An archived package leaves no workspace outside the archive to open.
+            If chkOpenWOR.Checked And Not optArchPackage.Checked Then
                 packager.ShowMI_WOR(My.Application.WOR_OUTPUT_PATH)
             End If
             If chkOpenFolder.Checked Then
-                packager.RunProcess("explorer.exe " & Chr(34) & My.Application.WOR_OUTPUT_DIR & Chr(34), False)
+                packager.RunProcess("explorer.exe " & Chr(34) & My.Application.WOR_ARCHIVE_DIR & Chr(34), False)
             End If
             If chkOpenReport.Checked Then
                 ' The report opened here is read from the startup folder, the same path passed

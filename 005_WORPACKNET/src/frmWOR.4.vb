@@ -128,7 +128,7 @@ Partial Public Class frmWOR
         'Видалення всіх файлів в тимчасовій дериктрії, і самої дериктрії
         If Directory.Exists(Application.StartupPath & "\temp") Then
             ' This On Error Resume Next stays in force for the rest of frmWOR_Load, so any later
-            ' failure here is skipped without a message, including the registry writes below.
+            ' failure here is skipped without a message.
             On Error Resume Next
             ' This removes the temp folder with everything in it. A locked file stops the delete,
             ' and the error is skipped.
@@ -168,12 +168,14 @@ Partial Public Class frmWOR
         End If
 
         'Addin to Windows contetx menu new core frocess.
+        ' From here on a failure is skipped, whether or not the temp folder was there.
+        On Error Resume Next
         If CBool((Microsoft.Win32.Registry.GetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", "") = "") Or (Microsoft.Win32.Registry.GetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", "") = Nothing)) Then
             ' The shell verb is written only when its command is missing or empty. Writing under
             ' HKEY_CLASSES_ROOT usually needs elevated rights; a refused write is skipped silently
-            ' because of the earlier On Error Resume Next. Explorer puts the clicked .wor path in
-            ' place of %1.
-            Microsoft.Win32.Registry.SetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", Application.StartupPath & "\WOR_PACK_NET.exe /input=%1")
+            ' because of the On Error Resume Next above. Explorer puts the clicked .wor path in
+            ' place of %1; the quotes keep paths with spaces whole.
+            Microsoft.Win32.Registry.SetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", Chr(34) & Application.StartupPath & "\WOR_PACK_NET.exe" & Chr(34) & " /input=" & Chr(34) & "%1" & Chr(34))
         End If
 
         My.Application.WOR_FILE_TEXT = ""

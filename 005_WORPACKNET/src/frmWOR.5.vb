@@ -187,7 +187,7 @@ L0:
             If grdFields.Item(2, e.RowIndex).Value.ToString = "" Then
                 grdFields.Item(2, e.RowIndex).Value = "20"
             End If
-            If CShort(grdFields.Item(2, e.RowIndex).Value) > 255 Or CShort(grdFields.Item(2, e.RowIndex).Value) < 1 Then
+            If CDbl(grdFields.Item(2, e.RowIndex).Value) > 255 Or CDbl(grdFields.Item(2, e.RowIndex).Value) < 1 Then
                 grdFields.Item(2, e.RowIndex).Value = "20"
             End If
         End If

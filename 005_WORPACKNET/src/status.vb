@@ -32,6 +32,6 @@ Public Class status
     ''' </summary>
     Private Sub status_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         Me.Left = Screen.PrimaryScreen.WorkingArea.Left
-        Me.Top = Screen.PrimaryScreen.WorkingArea.Height - Me.Height
+        Me.Top = Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height
     End Sub
 End Class

@@ -86,7 +86,9 @@ Namespace My
                     End
                 End If
                 ' Order matters: layers are read from the input, the map is saved, then packed.
-                ' Raster and PEN copies follow, and FinalizeWOR comes after all of them.
+                ' Raster and PEN copies follow, and FinalizeWOR comes after all of them. A step
+                ' that fails ends the pack with its error instead of the finish message.
+                On Error GoTo PackError
                 pkg = New Package
                 pkg.CreateLayersArray(My.Application.WOR_INPUT_PATH)
                 ' As in the wizard: the layer flags go into a temporary copy, which is packed.
@@ -117,6 +119,9 @@ Namespace My
                 ' The log goes to the application's own directory, not the output directory.
                 pkg.WriteLOG(My.Application.Info.DirectoryPath)
                 MsgBox(My.Settings("MSG_FINISH_PACK_EN").ToString & Format(Now, "G"), MsgBoxStyle.Information)
+                End
+PackError:
+                MsgBox("Error " & Err.Number & ": " & Err.Description, MsgBoxStyle.Critical)
                 End
             End If
 
