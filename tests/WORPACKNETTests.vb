@@ -325,6 +325,17 @@ Public Class WORPACKNETTests
     End Sub
 
     <Fact>
+    Public Sub StructureStep_APackageThatCannotBeWritten_GivesTheErrorNotTheFinishMessage()
+        Dim f As frmWOR = OpenPacker()
+        Dim sOut As String = StartStructureStep(f, New Workspace, False)
+        Directory.CreateDirectory(Path.Combine(sOut, "city.WOR"))
+        Using boxes As New ModalAnswers
+            f.cmdPack.PerformClick()
+            Assert.StartsWith("Error ", boxes.Shown.Single)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ColumnSizes_TableSuffixes_AndFullNames_FollowTheirRules()
         Dim w As New Workspace
         Dim pkg As New Package
@@ -392,12 +403,16 @@ Public Class WORPACKNETTests
             File.Copy(w.Wor, f.grid.Item(1, i).Value)
             f.grid.Item(5, i).Value = Setting("BATCH_RASTER_" & choices(i - 1) & "_UA")
         Next
-        ' A workspace of the same file name from another folder.
-        f.grid.Rows.Add()
+        ' A workspace of the same file name from another folder, then one whose package cannot be written.
+        f.grid.Rows.Add(2)
         f.grid.Item(1, 4).Value = New Workspace(bLost:=False).Wor
+        f.grid.Item(1, 5).Value = w.Wor
+        Directory.CreateDirectory(Path.Combine(sOut, "city_wor_5", "city.wor"))
         Using boxes As New ModalAnswers
             f.cmdBatchPack.PerformClick()
-            Assert.StartsWith(Setting("ERR_RUN_APP_UA") & "notepad.exe ", boxes.Shown.Single)
+            Assert.Equal(2, boxes.Shown.Count)
+            Assert.StartsWith("Error ", boxes.Shown(0))
+            Assert.StartsWith(Setting("ERR_RUN_APP_UA") & "notepad.exe ", boxes.Shown(1))
         End Using
         Dim wor As String = File.ReadAllText(Path.Combine(sOut, "city_wor", "city.wor"), Text.Encoding.GetEncoding(1251))
         Assert.Contains("Open Table ""Roads_map\ROADS"" As ROADS Interactive", wor)
