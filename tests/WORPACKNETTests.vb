@@ -84,7 +84,11 @@ Public Class WORPACKNETTests
 
     <Fact>
     Public Sub MainWindow_OpensLaidOutInUkrainian_WithTheBatchAndStatusWindows()
+        Const ShellVerb As String = "worfile\shell\Упакувати з допомогою WOR_PACK_NET"
+        Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree(ShellVerb, False)
         Dim f As frmWOR = OpenPacker()
+        ' The shell menu's command keeps the program and the clicked file whole, spaces and all.
+        Assert.Equal("""" & Application.StartupPath & "\WOR_PACK_NET.exe"" /input=""%1""", Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(ShellVerb & "\command").GetValue(""))
         Assert.Equal("Упакувати", f.cmdPack.Text)
         Assert.Equal(New Rectangle(3, 25, 690, 466), f.frStep0.Bounds)
         Assert.True(f.ClientRectangle.Contains(f.cmdClose.Bounds))
