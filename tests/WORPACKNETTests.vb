@@ -168,6 +168,15 @@ Public Class WORPACKNETTests
         End Using
         Assert.Equal({w.Wor, "city"}, {f.txtWORPath.Text, f.txtName.Text})
         f.txtWorNew.Text = sOut
+        ' Browsing again and cancelling keeps the boxes as they are.
+        f.txtName.Text = "pack"
+        Using New ModalAnswers(DialogResult.Cancel)
+            For Each sBrowse As String In {"PictureBox1_Click", "PictureBox2_Click"}
+                f.GetType.GetMethod(sBrowse, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.PictureBox1, EventArgs.Empty})
+            Next
+        End Using
+        Assert.Equal({"pack", sOut}, {f.txtName.Text, f.txtWorNew.Text})
+        f.txtName.Text = "city"
         f.chkRenameDir.Checked = True
         f.chkOpenFolder.Checked = True
         f.cmdPack.PerformClick()
@@ -396,6 +405,12 @@ Public Class WORPACKNETTests
             f.cmdBatchPack.PerformClick()
             Assert.Equal({Setting("DLG_SELECT_DIR_UA"), Setting("DLG_BATCH_NOWOR_UA")}, boxes.Shown)
         End Using
+        ' Cancelled browses change neither the folder nor the row.
+        Using New ModalAnswers(DialogResult.Cancel)
+            f.cmdBrowse.PerformClick()
+            f.GetType.GetMethod("grid_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.grid, New DataGridViewCellEventArgs(0, 0)})
+        End Using
+        Assert.Equal({sOut & "/", "/nonexistent/city.wor"}, {f.txtBatchPath.Text, f.grid.Item(1, 0).Value})
         f.grid.Item(1, 0).Value = w.Wor
         f.grid.Item(3, 0).Value = True
         f.grid.Item(4, 0).Value = True

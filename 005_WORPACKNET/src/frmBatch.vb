@@ -61,9 +61,9 @@ Public Class frmBatch
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
         With cdlFolder
             .Description = My.MySettings.Default.Item("DLG_SELECT_DIR_" & My.Application.UIL).ToString
-            .ShowDialog(Me)
-            ' The backslash is appended because output paths are built by plain concatenation.
-            If IO.Directory.Exists(.SelectedPath & "\") Then
+            ' The backslash is appended because output paths are built by plain concatenation. A
+            ' cancelled dialog leaves the box as it is.
+            If .ShowDialog(Me) = DialogResult.OK AndAlso IO.Directory.Exists(.SelectedPath & "\") Then
                 txtBatchPath.Text = .SelectedPath & "\"
             End If
         End With

@@ -30,9 +30,8 @@ Partial Public Class frmWOR
             .Title = My.Settings.Item("DLG_OPEN_WOR_" & My.Application.UIL).ToString
             .Filter = "MapInfo Workspace (*.WOR)|*.wor"
             .ShowReadOnly = False
-            ' The dialog result is not read. Only the FileName test below decides whether the text
-            ' boxes change.
-            .ShowDialog()
+            ' A cancelled dialog changes neither text box.
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
 
             'Заповнення полів елемементу форми "txt_wor_path"
             'Заповнення полів елемементу форми "txt_name" (name package)
@@ -64,10 +63,8 @@ Partial Public Class frmWOR
 
             'Текст який буде відображатись в диалоговом вікні FolderBrowserDialog
             .Description = My.Settings.Item("DLG_SELECT_DIR_" & My.Application.UIL).ToString
-            .ShowDialog()         'Показ диалогови вікна FolderBrowserDialog 
-            ' On cancel, SelectedPath keeps the value it had before, so the box gets
-            ' WOR_OUTPUT_DIR or the previous choice.
-            txtWorNew.Text = .SelectedPath      'Запис обраного каталогу у textbox
+            ' On cancel the box keeps what it holds.
+            If .ShowDialog() = DialogResult.OK Then txtWorNew.Text = .SelectedPath 'Запис обраного каталогу у textbox
         End With
     End Sub
 #End Region
