@@ -1484,24 +1484,26 @@ ERR_PackingWOR:
         Next i
         'Code and processing FieldIndex by column
         For i = 0 To grdFields.RowCount - 1
+            ' The field's new name in the form it is written in, which Modify also uses after the Rename.
+            Dim sNewName As String = Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase)
             'If current code column equal Old code for column
             For j = 0 To CInt(ARR_FIELDS.Length / 11 - 1)
                 If grdFields(4, i).Value.ToString = ARR_FIELDS(5, j).ToString Then
                     'Rename field name
                     'If current FieldsName not equal old Filedname
-                    If Not Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) = ARR_FIELDS(6, j).ToString Then
-                        InstructionExpression.AppendLine("Alter Table " & sTableName & " (Rename " & ARR_FIELDS(6, j).ToString & " " & Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) & ")")
+                    If Not sNewName = ARR_FIELDS(6, j).ToString Then
+                        InstructionExpression.AppendLine("Alter Table " & sTableName & " (Rename " & ARR_FIELDS(6, j).ToString & " " & sNewName & ")")
                     End If
                     'Change DataType
                     sColumnType = grdFields(1, i).Value.ToString
                     If ARR_FIELDS(7, j) <> GetColumnType(sColumnType) Then
                         Select Case GetColumnType(sColumnType)
                             Case COL_TYPE.COL_TYPE_CHAR
-                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_CHAR) & "))")
+                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & sNewName & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_CHAR) & "))")
                             Case COL_TYPE.COL_TYPE_DECIMAL
-                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_DECIMAL) & ",16))")
+                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & sNewName & " " & GetColumnTypeStr(sColumnType) & "(" & GetColumnSize(grdFields(2, i).Value.ToString, COL_TYPE.COL_TYPE_DECIMAL) & ",16))")
                             Case Else
-                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase) & " " & GetColumnTypeStr(sColumnType) & ")")
+                                InstructionExpression.AppendLine("Alter Table " & sTableName & " (Modify " & sNewName & " " & GetColumnTypeStr(sColumnType) & ")")
                         End Select
                     End If
                 End If
