@@ -8,7 +8,7 @@ Imports System.Text.RegularExpressions
 Partial Public Class frmWOR
     Inherits System.Windows.Forms.Form
 
-#Region "Choicce file button event handler (PictureBox1_Click)"
+#Region "Choose file button event handler (PictureBox1_Click)"
 
     'Обробник події натискання на кнопку виору файлу (*.WOR)
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
@@ -47,7 +47,7 @@ Partial Public Class frmWOR
     End Sub
 #End Region
 
-#Region "Choicce directory button event handler (PictureBox2_Click)"
+#Region "Choose directory button event handler (PictureBox2_Click)"
     'обробник події натискання кнопки вибору директорії для запису результатів упаковки
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
 

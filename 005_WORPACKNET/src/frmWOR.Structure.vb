@@ -5,11 +5,6 @@ Imports IxroVan
 Partial Class frmWOR
     Inherits System.Windows.Forms.Form
 
-#Region " Variables and objects "
-
-#End Region
-
-
     Private Function MI_Test() As Boolean
         Try
             ' MapInfo counts as present only when its COM class key has a non-empty default value.

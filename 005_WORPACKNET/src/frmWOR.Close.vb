@@ -5,8 +5,6 @@ Imports Microsoft.Win32
 Partial Public Class frmWOR
     Inherits System.Windows.Forms.Form
 
-#Region "Variables"
-
     ''' <summary>
     ''' Clears the restart flag, then ends the whole process, not just this form. End stops
     ''' execution at once, so FormClosing and FormClosed handlers, Finally blocks, Dispose and
@@ -21,7 +19,5 @@ Partial Public Class frmWOR
         End
 
     End Sub
-
-#End Region
 
 End Class

@@ -5,7 +5,6 @@ Imports System.Text.RegularExpressions
 Partial Public Class frmWOR
     Inherits System.Windows.Forms.Form
 
-#Region "Step3"
     ''' <summary>
     ''' Wizard driven by nStep. Each click starts at the current step and falls through to the
     ''' following steps until one needs user input. That step shows its panel, sets the next
@@ -487,5 +486,4 @@ On Error GoTo ShowError
 ShowError:
         Call ShowError()
     End Sub
-#End Region
 End Class
