@@ -80,24 +80,22 @@ Public Class IxroVan
                 ' Применяем границу области суммы
                 sSummRange = "A1:" & sSummRange
                 objE.Range(sSummRange & "").Select()
-                ' Borders 5 and 6 are the diagonals (xlDiagonalDown, xlDiagonalUp). Clearing them
-                ' leaves only edges and inside lines. Borders 7, 8 and 9 are the left, top and bottom
-                ' edges.
-                objE.Selection.Borders(5).LineStyle = xlNone
-                objE.Selection.Borders(6).LineStyle = xlNone
+                ' Clearing the diagonals leaves only edges and inside lines.
+                objE.Selection.Borders(xlDiagonalDown).LineStyle = xlNone
+                objE.Selection.Borders(xlDiagonalUp).LineStyle = xlNone
 
-                objE.Selection.Borders(7).LineStyle = xlContinuous
-                objE.Selection.Borders(7).Weight = xlThin
-                objE.Selection.Borders(7).ColorIndex = xlAutomatic
+                objE.Selection.Borders(xlEdgeLeft).LineStyle = xlContinuous
+                objE.Selection.Borders(xlEdgeLeft).Weight = xlThin
+                objE.Selection.Borders(xlEdgeLeft).ColorIndex = xlAutomatic
 
-                objE.Selection.Borders(8).LineStyle = xlContinuous
-                objE.Selection.Borders(8).Weight = xlThin
-                objE.Selection.Borders(8).ColorIndex = xlAutomatic
+                objE.Selection.Borders(xlEdgeTop).LineStyle = xlContinuous
+                objE.Selection.Borders(xlEdgeTop).Weight = xlThin
+                objE.Selection.Borders(xlEdgeTop).ColorIndex = xlAutomatic
 
-                objE.Selection.Borders(9).LineStyle = xlContinuous
-                objE.Selection.Borders(9).Weight = xlThin
+                objE.Selection.Borders(xlEdgeBottom).LineStyle = xlContinuous
+                objE.Selection.Borders(xlEdgeBottom).Weight = xlThin
 
-                objE.Selection.Borders(9).ColorIndex = xlAutomatic
+                objE.Selection.Borders(xlEdgeBottom).ColorIndex = xlAutomatic
 
                 objE.Selection.Borders(xlEdgeRight).LineStyle = xlContinuous
                 objE.Selection.Borders(xlEdgeRight).Weight = xlThin

@@ -352,12 +352,11 @@ ERR_CreateLayerArray:
         ' before End.
         My.Application.WOR_LOG_TEXT = My.Application.WOR_LOG_TEXT & vbCrLf & _
                                       Format(Now, "G") & " - Error " & Err.Number & ": " & Err.Description
-        ' The MsgBox button flags add up to 5 (1 + 4), which shows Retry and Cancel, and 4 is the
-        ' value Retry returns. Retry re-runs the failing statement through Resume. Any other
-        ' answer ends the whole program with End.
+        ' Retry re-runs the failing statement through Resume. Any other answer ends the whole
+        ' program with End.
         If Err.Number = -2147352567 Then
-            s = MsgBox(Err.Description, vbOKCancel + vbYesNo + vbCritical + vbQuestion)
-            If s = 4 Then
+            s = MsgBox(Err.Description, vbRetryCancel + vbCritical + vbQuestion)
+            If s = vbRetry Then
                 Resume
             End If
             End
@@ -420,8 +419,8 @@ ERR_CreateLayerArray:
         With MI
             strQuery = "Select * from " + sTable + " into Selection"
             .Do(strQuery)
-            ' 3 is SEL_INFO_NROWS, the row count of the selection just made.
-            NumRow = .Eval("SelectionInfo(" + CStr(3) + ")")
+            ' The row count of the selection just made.
+            NumRow = .Eval("SelectionInfo(" + CStr(SEL_INFO_NROWS) + ")")
             status.prBarFont.Value = 0
             status.prBarFont.Maximum = NumRow - 1
             status.lblStatusFont.Text = ""
@@ -897,8 +896,8 @@ ERR_PackingWOR:
         ' Same dialog rules as in CreateLayersArray: Retry resumes at the failing statement, and
         ' anything else ends the program.
         If Err.Number = -2147352567 Then
-            s = MsgBox(Err.Description, vbOKCancel + vbYesNo + vbCritical + vbQuestion)
-            If s = 4 Then
+            s = MsgBox(Err.Description, vbRetryCancel + vbCritical + vbQuestion)
+            If s = vbRetry Then
                 Resume
             End If
             End
@@ -1075,8 +1074,7 @@ ERR_PackingWOR:
                     If UNKNOWN_RASTER <> "" Then
                         'Show message box and ask user for choice rastName
                         answer = MsgBox(My.Settings("MGS_FOUND_RASTER_" & My.Application.UIL).ToString & UNKNOWN_RASTER & My.Settings("MGS_RASTER_NOEXISTS_" & My.Application.UIL).ToString & vbCrLf & My.Settings("MGS_RASTER_QUE_" & My.Application.UIL).ToString, vbQuestion + vbYesNo)
-                        ' 6 is the Yes button.
-                        If answer = 6 Then
+                        If answer = vbYes Then
                             OpenDialog = New Windows.Forms.OpenFileDialog
                             OpenDialog.Title = My.Settings("DLG_CHOOSE_RASTER_" & My.Application.UIL).ToString & UNKNOWN_RASTER
                             OpenDialog.Filter = "JPEG file Interchange Format (*.JPG)|*.jpg|Windows Bitmap (*.BMP)|*.bmp|Graphics Interchange Format (*.GIF)|*.gif|Portable Network Graphics (*.PNG)|*.png|Tagged Image File Format (*.TIF)|*.tif|All Files (*.*)|*.*"
@@ -1399,7 +1397,7 @@ ERR_PackingWOR:
         ' Only rows that have an object are selected, so rows without geometry are missing from
         ' the grid.
         MI.Do("SELECT * FROM " & sTableName & " INTO SEL_TMP WHERE Object")
-        v = MI.Eval("SelectionInfo(" & CStr(3) & ")")
+        v = MI.Eval("SelectionInfo(" & SEL_INFO_NROWS & ")")
         With ReturnValueTo
             .RowCount = 0
             .ColumnCount = 0

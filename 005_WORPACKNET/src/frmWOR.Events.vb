@@ -99,9 +99,9 @@ Partial Public Class frmWOR
         'Процедура визначення установки MI Pitney Works
         If MI_Test() = False Then
             msgErrMI = MsgBox(My.Settings.Item("MSG_ERR_MI_" & My.Application.UIL).ToString & vbCrLf & My.Settings.Item("MSG_ERR_MI_QUE_" & My.Application.UIL).ToString, MsgBoxStyle.YesNo + MsgBoxStyle.Critical)
-            ' 6 is the Yes answer. Yes carries on with the MI-dependent groups and batch mode
-            ' disabled and valMI set to False. Any other answer ends the program at once.
-            If msgErrMI = 6 Then
+            ' Yes carries on with the MI-dependent groups and batch mode disabled and valMI set to
+            ' False. Any other answer ends the program at once.
+            If msgErrMI = vbYes Then
                 GroupBox8.Enabled = False
                 GroupBox9.Enabled = False
                 GroupBox10.Enabled = False

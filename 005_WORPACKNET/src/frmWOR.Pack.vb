@@ -39,8 +39,7 @@ On Error GoTo ShowError
             Dim fso_files2 As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(txtWorNew.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
             If folders2.Count > 0 Or fso_files2.Count > 0 Then
                 Dim q As Short = MsgBox(My.Settings.Item("MSG_FILES_EXISTS_" & My.Application.UIL).ToString, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical)
-                ' 7 is the No result of MsgBox.
-                If q = 7 Then
+                If q = vbNo Then
                     nStep = 1
                     Exit Sub
                 End If

@@ -42,9 +42,8 @@ Partial Class frmWOR
             nResult = CShort(MsgBox(My.MySettings.Default("MSG_DEL_ROW_" & My.Application.UIL).ToString, MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2))
         End If
 
-        ' The OK button of an OkCancel box returns 1. Cancel, the default button, leaves the row
-        ' in place.
-        If nResult = 1 Then
+        ' Cancel, the default button, leaves the row in place.
+        If nResult = vbOK Then
             grdFields.Rows.RemoveAt(grdFields.CurrentRow.Index)
         End If
 
