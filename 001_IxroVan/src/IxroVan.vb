@@ -79,7 +79,7 @@ Public Class IxroVan
 
                 ' Применяем границу области суммы
                 sSummRange = "A1:" & sSummRange
-                objE.Range(sSummRange & "").Select()
+                objE.Range(sSummRange).Select()
                 ' Clearing the diagonals leaves only edges and inside lines.
                 objE.Selection.Borders(xlDiagonalDown).LineStyle = xlNone
                 objE.Selection.Borders(xlDiagonalUp).LineStyle = xlNone
@@ -136,7 +136,6 @@ Public Class IxroVan
         'Change the properties of the ProcessStartInfo object
 
         Try
-            info.FileName = ProgramName
             info.CreateNoWindow = True
             info.WindowStyle = ProcessWindowStyle.Normal
             ' The path is handed to explorer.exe, so the shell opens a folder or the file's
@@ -224,7 +223,7 @@ Public Class IxroVan
             stream_obj.Close()
         Finally
             ' Finally releases the file even when Write throws.
-            If Not (stream_obj Is Nothing) Then DirectCast(stream_obj, IDisposable).Dispose()
+            If Not (stream_obj Is Nothing) Then stream_obj.Dispose()
         End Try
     End Sub
 End Class

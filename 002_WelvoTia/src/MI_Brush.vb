@@ -15,7 +15,7 @@ Module MI_Brush
         ' The key is the column digit followed by the row digit, so column 4, row 0 gives "40",
         ' not "04". Only single-digit values produce a matching key: column 10 would give "100"
         ' and no Case would match.
-        sID = String.Concat(CInt(nCol), CInt(nRow)).ToString
+        sID = String.Concat(nCol, nRow)
 
         bmp = New Bitmap(32, 32, Imaging.PixelFormat.Format24bppRgb)
 

@@ -1,9 +1,9 @@
 Public Class frmImg
 
     Private Sub grdImg_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdImg.CellContentClick
-        Dim img As Image = CType(MI_Brush.CreateImg(CShort(e.ColumnIndex), CShort(e.RowIndex)), Image)
+        Dim img As Image = MI_Brush.CreateImg(e.ColumnIndex, e.RowIndex)
         ' Saves the picked cell as column digit then row digit, so column 3, row 5 gives "35".
-        frmMakeBrush.grdColor.Item(12, frmMakeBrush.RowID).Value = (e.ColumnIndex & e.RowIndex).ToString
+        frmMakeBrush.grdColor.Item(12, frmMakeBrush.RowID).Value = e.ColumnIndex & e.RowIndex
         frmMakeBrush.grdColor.Item(2, frmMakeBrush.RowID).Value = img
         Application.DoEvents()
         ' Setting DialogResult closes the modal picker and gives the Brush Maker back; the picker

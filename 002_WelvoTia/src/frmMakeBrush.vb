@@ -35,7 +35,7 @@ Public Class frmMakeBrush
             Next id
         Else
             ' An empty grid still writes Count = 0, so reopening the file gives no rows.
-            IniFile.writeINI(sFile, "GENERAL", "Count", CStr(0))
+            IniFile.writeINI(sFile, "GENERAL", "Count", "0")
         End If
     End Sub
         
@@ -219,7 +219,7 @@ P:
                 grdColor.Item(11, i).Value = MI_Brush.MakeSample(Chblock, R, G, B, False, 255, 255, 255)
             End If
             prBar.Value = i
-            lblStatus.Text = "Перемальовую зразок " & CInt(i) & " із " & CInt(Rc)
+            lblStatus.Text = "Перемальовую зразок " & i & " із " & Rc
             ' Lets the progress bar and status repaint during long loops. Other UI events can also
             ' run mid-loop.
             Application.DoEvents()
@@ -334,7 +334,7 @@ P:
                 .Item(12, i - 1).Value = Chblock
                 ' i runs from 1 to Rc, so the bar ends exactly at Maximum.
                 prBar.Value = i
-                lblStatus.Text = "Завантажую запис " & CInt(i) & " із " & CInt(Rc)
+                lblStatus.Text = "Завантажую запис " & i & " із " & Rc
                 Application.DoEvents()
             Next
         End With
@@ -393,7 +393,6 @@ P:
 
     Private Sub LoadBackImg()
         'Завантаження картинок для порожнього фону для вставки у формі вибору.
-        Dim ImgFon As Image
         With frmImg.grdImg
             ' The picker grid is 8 columns by 5 rows, and cell (i, ii) shows CreateImg(i, ii). So
             ' a pattern ID's first digit is 0 to 7 and its second digit is 0 to 4. frmImg.grdImg
@@ -408,8 +407,7 @@ P:
 
             For i As Short = 0 To 7
                 For ii As Short = 0 To 4
-                    ImgFon = MI_Brush.CreateImg(i, ii)
-                    .Item(i, ii).Value = ImgFon
+                    .Item(i, ii).Value = MI_Brush.CreateImg(i, ii)
                 Next
             Next
         End With

@@ -428,7 +428,7 @@ ERR_CreateLayerArray:
             ' Only selections with one or more rows are scanned.
             If NumRow > 0 Then
                 .Do("Fetch First From Selection")
-                For Rownum = 1 To CDbl(NumRow)
+                For Rownum = 1 To NumRow
                     ' Rows are walked with a cursor: Fetch First before the loop and Fetch Next at
                     ' the end of each pass. The 2 passed to ObjectInfo below is OBJ_INFO_TEXTFONT
                     ' for text and OBJ_INFO_SYMBOL for points.
@@ -683,11 +683,11 @@ ERR_CreateLayerArray:
             GetRasterProp = myBitMap.Height
         End If
 
-        If nFlags = nFlags.rasterDPI Then
+        If nFlags = RasterPropertiesFlags.rasterDPI Then
             GetRasterProp = myBitMap.HorizontalResolution
         End If
 
-        If nFlags = nFlags.rasterPixelFormat Then
+        If nFlags = RasterPropertiesFlags.rasterPixelFormat Then
             GetRasterProp = myBitMap.PixelFormat.ToString
         End If
         myBitMap.Dispose()
@@ -958,7 +958,7 @@ ERR_PackingWOR:
             End If
         Next
         If CreateFullName.StartsWith("\") Then
-            CreateFullName = CreateFullName.Substring(1).ToString
+            CreateFullName = CreateFullName.Substring(1)
         End If
     End Function
 
@@ -991,7 +991,6 @@ ERR_PackingWOR:
     '''</summary>
     Public Sub FinalizeWOR()
         Dim OBJ_ENC As System.Text.Encoding
-        Dim WOR_LINE As String
         OBJ_ENC = System.Text.Encoding.GetEncoding(1251)
         ' Overwrites any existing file and uses code page 1251, the one the input was read with,
         ' so Cyrillic text survives the round trip.
@@ -1018,9 +1017,8 @@ ERR_PackingWOR:
     '''<param name="WaitFor">Флаг ожидания завершения программы</param>
     Public Sub RunProcess(ByVal ProgramName As String, ByVal WaitFor As Boolean)
         'Возращаем HANDLE нашего процесса
-        Dim MyApp As String = ProgramName
         Dim MyHWND As Long
-        MyHWND = Shell(MyApp, vbNormalFocus, WaitFor)
+        MyHWND = Shell(ProgramName, vbNormalFocus, WaitFor)
         Dim MyProcessHandle As IntPtr
         Dim ExitCode As Integer
         On Error Resume Next
@@ -1028,7 +1026,7 @@ ERR_PackingWOR:
         ' code is no longer 259 and calls DoEvents each round so the forms keep repainting.
         MyProcessHandle = OpenProcess(&H400, 0, MyHWND)
         If Err.Number <> 0 Then
-            MsgBox(My.Settings("ERR_RUN_APP_" & My.Application.UIL).ToString & MyApp, vbCritical, )
+            MsgBox(My.Settings("ERR_RUN_APP_" & My.Application.UIL).ToString & ProgramName, vbCritical, )
         Else
             Do
                 GetExitCodeProcess(MyProcessHandle, ExitCode)
@@ -1408,7 +1406,7 @@ ERR_PackingWOR:
                 .Columns.Add(ARR_FIELDS(0, j).ToString, ARR_FIELDS(0, j).ToString)
             Next j
             MI.Do("Fetch First From SEL_TMP")
-            For i = 0 To CInt(v - 1)
+            For i = 0 To v - 1
                 .Rows.Add()
                 For j = 1 To CInt(ARR_FIELDS.Length / 11)
                     .Item("RowID", i).Value = MI.Eval("SEL_TMP.RowID")

@@ -191,7 +191,7 @@ Public Sub ReReadFont(ByRef sFont As String, ByRef sSupportFolder As String, ByR
   sDestPath = ""
   ' The return value is discarded. sDestPath receives the Fonts folder path, and stays empty if
   ' the lookup fails.
-  sSrcPath = CStr(GetSystemFolderPath(HWND, CShort(SHELLFOLDERS.CSIDL_FONTS), sDestPath))
+  GetSystemFolderPath(HWND, SHELLFOLDERS.CSIDL_FONTS, sDestPath)
   sSrcPath = sDestPath
   If (LCase(Right(sFont, 4)) = " cyr") Then sFont = Left(sFont, Len(sFont) - 4)
 

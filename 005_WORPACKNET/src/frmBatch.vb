@@ -138,7 +138,7 @@ Public Class frmBatch
             .Width = 140
             .SortMode = DataGridViewColumnSortMode.NotSortable
             .AutoComplete = True
-            .ToolTipText = My.MySettings.Default.Item("BATCH_GRD_RASTER_TIP_" & My.Application.UIL).ToString.ToString
+            .ToolTipText = My.MySettings.Default.Item("BATCH_GRD_RASTER_TIP_" & My.Application.UIL).ToString
             ' These texts must match the Select Case in cmdBatchPack_Click, which compares by
             ' text.
             .Items.Add(My.MySettings.Default.Item("BATCH_RASTER_NOCOPY_" & My.Application.UIL).ToString)

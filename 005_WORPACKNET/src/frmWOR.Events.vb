@@ -41,7 +41,7 @@ Partial Public Class frmWOR
                 ' This drops the last four characters, the ".wor" extension. For example,
                 ' "city.wor" gives "city". A name shorter than four characters raises an error,
                 ' which is skipped, so the old package name stays.
-                txtName.Text = Strings.Left(FileIO.FileSystem.GetName(txtWORPath.Text), Len(FileIO.FileSystem.GetName(txtWORPath.Text)) - 4).ToString
+                txtName.Text = Strings.Left(FileIO.FileSystem.GetName(txtWORPath.Text), Len(FileIO.FileSystem.GetName(txtWORPath.Text)) - 4)
             End If
         End With
     End Sub
@@ -167,7 +167,7 @@ Partial Public Class frmWOR
         'Addin to Windows contetx menu new core frocess.
         ' From here on a failure is skipped, whether or not the temp folder was there.
         On Error Resume Next
-        If CBool((Microsoft.Win32.Registry.GetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", "") = "") Or (Microsoft.Win32.Registry.GetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", "") = Nothing)) Then
+        If (Microsoft.Win32.Registry.GetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", "") = "") Or (Microsoft.Win32.Registry.GetValue("HKEY_CLASSES_ROOT\worfile\shell\" & "Упакувати з допомогою WOR_PACK_NET" & "\command", "", "") = Nothing) Then
             ' The shell verb is written only when its command is missing or empty. Writing under
             ' HKEY_CLASSES_ROOT usually needs elevated rights; a refused write is skipped silently
             ' because of the On Error Resume Next above. Explorer puts the clicked .wor path in

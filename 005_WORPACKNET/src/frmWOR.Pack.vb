@@ -1,4 +1,3 @@
-Imports IxroVan.IXROVANLib
 Imports System.IO
 Imports System.Text.RegularExpressions
 
@@ -477,7 +476,7 @@ On Error GoTo ShowError
             packager = Nothing
             ' Sets Restart=1 in the current user's registry, then starts a new instance of the
             ' application so every field and nStep start fresh.
-            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WOR_PACK_NET", "Restart", CInt(1))
+            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\WOR_PACK_NET", "Restart", 1)
             Application.Restart()
         End If
         ' Needed so the normal path does not fall through into the ShowError label.

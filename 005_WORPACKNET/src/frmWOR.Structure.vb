@@ -39,7 +39,7 @@ Partial Class frmWOR
             MsgBox(My.MySettings.Default("MSG_STRUCTURE_NOFIELD_" & My.Application.UIL).ToString, MsgBoxStyle.Information)
             Exit Sub
         Else
-            nResult = CShort(MsgBox(My.MySettings.Default("MSG_DEL_ROW_" & My.Application.UIL).ToString, MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2))
+            nResult = MsgBox(My.MySettings.Default("MSG_DEL_ROW_" & My.Application.UIL).ToString, MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2)
         End If
 
         ' Cancel, the default button, leaves the row in place.
