@@ -356,7 +356,7 @@ Public Class WORPACKNETTests
             pkg.GetColumnSize("abc", Package.COL_TYPE.COL_TYPE_CHAR), pkg.GetColumnSize("40", Package.COL_TYPE.COL_TYPE_CHAR), pkg.GetColumnSize("", Package.COL_TYPE.COL_TYPE_DECIMAL),
             pkg.GetColumnSize("25", Package.COL_TYPE.COL_TYPE_DECIMAL), pkg.GetColumnSize("12", Package.COL_TYPE.COL_TYPE_DECIMAL)}.Select(Function(n) CInt(n)))
         Dim Hidden As Func(Of String, String, String) = Function(sName, sArg) CStr(GetType(Package).GetMethod(sName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pkg, {sArg}))
-        Assert.Equal({"ROADS", "ROADS", "ROADS", ""}, {"ROADS Interactive", "ROADS ReadOnly Hide", "ROADS Hide", "ROADS"}.Select(Function(s) Hidden("GetOpenTableType", s)))
+        Assert.Equal({"ROADS", "ROADS", "ROADS", ""}, {"ROADS Interactive", "ROADS ReadOnly Hide", "ROADS Hide", "ROADS"}.Select(Function(s) Hidden("GetOpenTableAlias", s)))
         pkg.CreateLayersArray(w.Wor)
         Assert.Equal({"Roads_map\ROADS", "Roads_map\roads", "CITIES_LOST_Map\CITIES", "NOTES", "OTHER"}, {"ROADS", "roads", "CITIES", "NOTES", "OTHER"}.Select(Function(s) Hidden("CreateFullName", s)))
     End Sub

@@ -20,12 +20,12 @@ Public Class frmImg
         grdImg.ClearSelection()
         Dim clm As Short
         Dim row As Short
-        Dim lng As String
+        Dim PatternID As String
 
-        lng = frmMakeBrush.grdColor.Item(12, frmMakeBrush.RowID).Value
+        PatternID = frmMakeBrush.grdColor.Item(12, frmMakeBrush.RowID).Value
         ' Reads that text back one character each: first is the column, second the row.
-        clm = CShort(lng.Substring(0, 1))
-        row = CShort(lng.Substring(1, 1))
+        clm = CShort(PatternID.Substring(0, 1))
+        row = CShort(PatternID.Substring(1, 1))
 
         grdImg.Item(clm, row).Selected = True
     End Sub

@@ -164,16 +164,16 @@ P:
                 End If
 
                 'Друк на колонку 11 (попереднє приставлення)
-                Dim Chblock As String = grdColor.Item(12, e.RowIndex).Value
+                Dim PatternID As String = grdColor.Item(12, e.RowIndex).Value
                 ' An empty pattern ID falls back to "10", the same default RowsAdded gives a new
                 ' row.
-                If Chblock = Nothing Then Chblock = "10"
+                If PatternID = Nothing Then PatternID = "10"
                 If bBack Then
-                    grdColor.Item(11, e.RowIndex).Value = MI_Brush.MakeSample(Chblock, R, G, B, True, R_b, G_b, B_b)
+                    grdColor.Item(11, e.RowIndex).Value = MI_Brush.MakeSample(PatternID, R, G, B, True, R_b, G_b, B_b)
                 Else
                     ' Without a background, the stored background colours are ignored and the
                     ' preview is drawn on white (255, 255, 255).
-                    grdColor.Item(11, e.RowIndex).Value = MI_Brush.MakeSample(Chblock, R, G, B, False, 255, 255, 255)
+                    grdColor.Item(11, e.RowIndex).Value = MI_Brush.MakeSample(PatternID, R, G, B, False, 255, 255, 255)
                 End If
 
             End If
@@ -203,7 +203,7 @@ P:
         For i As Short = 0 To Rc - 1
             Dim R, G, B, R_b, G_b, B_b As Short
             Dim bBack As Boolean
-            Dim Chblock As String
+            Dim PatternID As String
             R = grdColor.Item(3, i).Value
             G = grdColor.Item(4, i).Value
             B = grdColor.Item(5, i).Value
@@ -211,12 +211,12 @@ P:
             G_b = grdColor.Item(8, i).Value
             B_b = grdColor.Item(9, i).Value
             bBack = grdColor.Item(6, i).Value
-            Chblock = grdColor.Item(12, i).Value
+            PatternID = grdColor.Item(12, i).Value
             'Друк на колонку 11 (попереднє приставлення)
             If bBack Then
-                grdColor.Item(11, i).Value = MI_Brush.MakeSample(Chblock, R, G, B, True, R_b, G_b, B_b)
+                grdColor.Item(11, i).Value = MI_Brush.MakeSample(PatternID, R, G, B, True, R_b, G_b, B_b)
             Else
-                grdColor.Item(11, i).Value = MI_Brush.MakeSample(Chblock, R, G, B, False, 255, 255, 255)
+                grdColor.Item(11, i).Value = MI_Brush.MakeSample(PatternID, R, G, B, False, 255, 255, 255)
             End If
             prBar.Value = i
             lblStatus.Text = "Перемальовую зразок " & i & " із " & Rc
@@ -305,14 +305,14 @@ P:
             For i As Short = 1 To Rc
                 'назва
                 .Item(1, i - 1).Value = IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Name", "")
-                Dim Chblock As String
+                Dim PatternID As String
                 ' GetID returns a pattern ID of at least two characters. The first digit is the
                 ' picture column and the second is the row, as laid out by LoadBackImg. For
                 ' example, "10" gives CreateImg(1, 0), the same image a new row gets.
-                Chblock = MI_Brush.GetID(IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Pattern", "10")) 
+                PatternID = MI_Brush.GetID(IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Pattern", "10")) 
                 Dim col, row As Short 
-                col = Chblock.Substring(0, 1)
-                row = Chblock.Substring(1, 1) 
+                col = PatternID.Substring(0, 1)
+                row = PatternID.Substring(1, 1) 
                 .Item(2, i - 1).Value = MI_Brush.CreateImg(col, row)
 
                 .Item(3, i - 1).Value = IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "R", "0")
@@ -331,7 +331,7 @@ P:
                 .Item(9, i - 1).Value = IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Back_B", "0")
                 .Item(10, i - 1).Value = IniFile.sGetINI(sFile, "BRUSH_" & CStr(i), "Desc", "")
 
-                .Item(12, i - 1).Value = Chblock
+                .Item(12, i - 1).Value = PatternID
                 ' i runs from 1 to Rc, so the bar ends exactly at Maximum.
                 prBar.Value = i
                 lblStatus.Text = "Завантажую запис " & i & " із " & Rc

@@ -25,7 +25,7 @@ Public Class LabelEffects
     Public LabelFontEffect_Expanded As MI_Font_Effect
     Public LabelLineStyle As String
     Public Function ApplyLabelStyle(ByVal CurLayer As Short) As String
-        Dim CurSuit As Long
+        Dim CurStyle As Long
         Dim CMD As String
         CMD = "Set map layer " & CurLayer & " Label " & LabelDuplicate
         CMD = CMD + " " + LabelOverlap
@@ -35,8 +35,8 @@ Public Class LabelEffects
         CMD = CMD + " " + LabelLineStyle
         ' The sum equals a bitwise OR only while each field holds None or its own distinct flag.
         ' Bold+Italic+Shadow gives 1+2+32 = 35.
-        CurSuit = LabelFontEffect_Bold + LabelFontEffect_Caps + LabelFontEffect_Expanded + LabelFontEffect_Italic + LabelFontEffect_Shadow + LabelFontEffect_Underline
-        CMD = CMD & " Font (""" & LabelFontName & """," & CurSuit & "," & LabelFontSize & "," & LabelFontColor & ")"
+        CurStyle = LabelFontEffect_Bold + LabelFontEffect_Caps + LabelFontEffect_Expanded + LabelFontEffect_Italic + LabelFontEffect_Shadow + LabelFontEffect_Underline
+        CMD = CMD & " Font (""" & LabelFontName & """," & CurStyle & "," & LabelFontSize & "," & LabelFontColor & ")"
         Return CMD
     End Function
 End Class

@@ -224,24 +224,20 @@ Partial Public Class Package
         ReDim ARR_LAYERS_INFO(7, 0)
         ReDim ARR_WINDOW(2, 0)
         Dim OBJ_ENC As System.Text.Encoding
-        Dim TabType As TableType
         Dim WinTypeArr As WinType
         Dim counter_arr As Short = 0
         Dim nCount As Short
-        Dim UNMAP_NCOUNT As Short
+        Dim TABLE_NUM As Short
         Dim LAYERS_COUNT As Short
-        Dim MCount As Integer
-        Dim MAP_WIN_NAME As String
-        Dim WinNameArr As String
+        Dim MAP_WIN_ID As Integer
         Dim TxtString As String
         Dim s As Short
         Dim t As Short
         Dim n As Short
         Dim i As Short
-        Dim k As Short
         Dim c As Short
-        Dim MAP_NCOUNT As Short
-        Dim MAP_COUNT As Short
+        Dim TABLES_COUNT As Short
+        Dim WINDOWS_COUNT As Short
         Dim v As String
         Dim c1 As String
         LineCount = 0
@@ -261,10 +257,10 @@ Partial Public Class Package
                 c = InStr(1, TxtString, " As ")
                 ' Keeps the text after " As ". c points at the space before "As", and the four
                 ' characters of " As " end at c + 3. For Open Table "C:\a.TAB" As ROADS
-                ' Interactive this leaves "ROADS Interactive", which GetOpenTableType trims to
+                ' Interactive this leaves "ROADS Interactive", which GetOpenTableAlias trims to
                 ' ROADS.
                 c1 = Microsoft.VisualBasic.Right(TxtString, Len(TxtString) - c - 3)
-                c1 = GetOpenTableType(c1)
+                c1 = GetOpenTableAlias(c1)
                 ' ReDim Preserve can only grow the last dimension, which is why the array is laid
                 ' out as (field, table) and not (table, field).
                 ReDim Preserve ARR_LAYERS_INFO(7, counter_arr)
@@ -279,17 +275,17 @@ Partial Public Class Package
         'Открываем wor-файл
         MI.Do("Run Application " + Chr(34) + sFile + Chr(34))
         'Получаем название слоя и тип таблицы
-        MAP_NCOUNT = counter_arr
+        TABLES_COUNT = counter_arr
         ' The workspace is already running in MapInfo at this point, so the aliases parsed above
         ' name open tables. TableInfo returns each table's type into row 1.
-        For UNMAP_NCOUNT = 0 To MAP_NCOUNT - 1
+        For TABLE_NUM = 0 To TABLES_COUNT - 1
             'Вытаскиваем название таблиц
-            ARR_LAYERS_INFO(1, UNMAP_NCOUNT) = CType(MI.eval("TableInfo(" & Chr(34) & ARR_LAYERS_INFO(0, UNMAP_NCOUNT).ToString & Chr(34) & ", " & TAB_INFO_TYPE & ")"), TableType)
+            ARR_LAYERS_INFO(1, TABLE_NUM) = CType(MI.eval("TableInfo(" & Chr(34) & ARR_LAYERS_INFO(0, TABLE_NUM).ToString & Chr(34) & ", " & TAB_INFO_TYPE & ")"), TableType)
         Next
         'В цикле считаем количество окон и их тип
-        MAP_COUNT = MI.eval("NumWindows()")
-        UNMAP_NCOUNT = 0
-        For nCount = 0 To MAP_COUNT - 1
+        WINDOWS_COUNT = MI.eval("NumWindows()")
+        TABLE_NUM = 0
+        For nCount = 0 To WINDOWS_COUNT - 1
             ReDim Preserve ARR_WINDOW(2, nCount)
             ' WindowID takes a 1-based position, hence nCount + 1. ARR_WINDOW row 0 keeps the
             ' zero-based position.
@@ -299,22 +295,22 @@ Partial Public Class Package
             ARR_WINDOW(2, nCount) = WinTypeArr
             If WinTypeArr = WinType.WIN_MAPPER Then
                 'Обнаружция карта
-                MCount = MI.eval("WindowID(" & CStr(nCount + 1) & ")")
+                MAP_WIN_ID = MI.eval("WindowID(" & CStr(nCount + 1) & ")")
                 ' Layers are numbered from 1 to the count MapperInfo returns.
-                LAYERS_COUNT = CType(MI.eval("MapperInfo(" & CStr(MCount) & ", " & MAPPER_INFO_LAYERS & ")"), Short)
+                LAYERS_COUNT = CType(MI.eval("MapperInfo(" & CStr(MAP_WIN_ID) & ", " & MAPPER_INFO_LAYERS & ")"), Short)
                 For n = 1 To LAYERS_COUNT
                     'Обходим карту
-                    TxtString = CType(MI.eval("LayerInfo(" & CStr(MCount) & ", " & CStr(n) & ", " & LAYER_INFO_NAME & ")"), String)
+                    TxtString = CType(MI.eval("LayerInfo(" & CStr(MAP_WIN_ID) & ", " & CStr(n) & ", " & LAYER_INFO_NAME & ")"), String)
                     ' Every table is compared with this layer. A table that is a layer in several
                     ' maps keeps the window scanned last, so it is packed into that window's
                     ' folder.
-                    For i = 0 To MAP_NCOUNT - 1
+                    For i = 0 To TABLES_COUNT - 1
                         'Обходим таблицы
                         If TxtString = ARR_LAYERS_INFO(0, i).ToString Then
                             'Проверяем, если текущий слой - не слой поиска
                             ARR_LAYERS_INFO(2, i) = ARR_WINDOW(1, nCount)
                             ' Row 3 being set is what GetUnmapped later treats as "mapped".
-                            ARR_LAYERS_INFO(3, i) = MCount
+                            ARR_LAYERS_INFO(3, i) = MAP_WIN_ID
                             ARR_LAYERS_INFO(4, i) = n
                         ElseIf ARR_LAYERS_INFO(2, i) = Nothing Then
                             ' Tables not matched so far get "" in row 2, and a later match
@@ -328,7 +324,7 @@ Partial Public Class Package
             End If
         Next
         'Сохраняем в массив информацию по изображениям
-        For t = 0 To MAP_NCOUNT - 1
+        For t = 0 To TABLES_COUNT - 1
             ' Only image tables that are layers of a map get a path in row 5, because LayerInfo
             ' needs the window ID and layer number from rows 3 and 4.
             If ARR_LAYERS_INFO(1, t) = TableType.TAB_TYPE_IMAGE Then
@@ -594,7 +590,7 @@ ERR_CreateLayerArray:
         Dim myPos As Integer
         Dim sRasterPath As String = ""
         Dim OBJ_ENC As System.Text.Encoding
-        Dim fileName, filePath, FullName, FileExtension As String
+        Dim FullName, FileExtension As String
         Dim addPath As String
         OBJ_ENC = System.Text.Encoding.GetEncoding(1251)
         Dim reader As New StreamReader(sTABPath, OBJ_ENC)
@@ -694,12 +690,12 @@ ERR_CreateLayerArray:
     End Function
 
     '''<summary>
-    '''Получение расширения открываемой таблицы
+    '''Получение псевдонима открываемой таблицы
     '''</summary>
     '''<param name="TableName">Название таблицы</param>
-    '''<returns>Возвращает текущее расширение таблицы</returns>
-    Private Function GetOpenTableType(ByVal TableName As String) As String
-        Dim DecodedStringResult As String = ""
+    '''<returns>Возвращает псевдоним таблицы</returns>
+    Private Function GetOpenTableAlias(ByVal TableName As String) As String
+        Dim sAlias As String = ""
         Dim Position As Short
 
         ' Suffixes are tried in the order Interactive, ReadOnly, Hide, and the text before the
@@ -707,20 +703,20 @@ ERR_CreateLayerArray:
         ' is "".
         Position = InStr(1, TableName, " Interactive")
         If Position > 0 Then
-            DecodedStringResult = Microsoft.VisualBasic.Left(TableName, Position - 1)
+            sAlias = Microsoft.VisualBasic.Left(TableName, Position - 1)
         Else
             Position = InStr(1, TableName, " ReadOnly")
             If Position > 0 Then
-                DecodedStringResult = Microsoft.VisualBasic.Left(TableName, Position - 1)
+                sAlias = Microsoft.VisualBasic.Left(TableName, Position - 1)
             Else
                 Position = InStr(1, TableName, " Hide")
                 If Position > 0 Then
-                    DecodedStringResult = Microsoft.VisualBasic.Left(TableName, Position - 1)
+                    sAlias = Microsoft.VisualBasic.Left(TableName, Position - 1)
                 End If
             End If
         End If
 
-        Return DecodedStringResult
+        Return sAlias
     End Function
 
     '''<summary>
@@ -735,8 +731,6 @@ ERR_CreateLayerArray:
         Dim c As Short
         Dim c1 As String
         Dim i As Short
-        Dim counter As Short = 0
-        Dim Unmapped As Boolean
         Dim FullName As String
         Dim s As Short
 
@@ -801,7 +795,7 @@ ERR_CreateLayerArray:
                 'Обнаружили строку с открываемой таблицей, определяют её имя
                 i = InStr(1, TxtString, " As ")
                 c1 = Microsoft.VisualBasic.Right(TxtString, Len(TxtString) - i - 3)
-                c1 = GetOpenTableType(c1)
+                c1 = GetOpenTableAlias(c1)
                 'TABLE INITIALIZE
                 'Копируем шрифты, делаем это в первую очередь
                 If packSet.FontCopy Then
@@ -913,7 +907,6 @@ ERR_PackingWOR:
     Public Sub MapSaver()
         On Error Resume Next
         Dim WinApp As Short
-        Dim RFolderMap, WinMAP As Short
         Dim WinCount As Int32
         Dim MapWinName As String
         WinCount = CInt(ARR_WINDOW.Length / 3)
@@ -1017,14 +1010,14 @@ ERR_PackingWOR:
     '''<param name="WaitFor">Флаг ожидания завершения программы</param>
     Public Sub RunProcess(ByVal ProgramName As String, ByVal WaitFor As Boolean)
         'Возращаем HANDLE нашего процесса
-        Dim MyHWND As Long
-        MyHWND = Shell(ProgramName, vbNormalFocus, WaitFor)
+        Dim MyProcessID As Long
+        MyProcessID = Shell(ProgramName, vbNormalFocus, WaitFor)
         Dim MyProcessHandle As IntPtr
         Dim ExitCode As Integer
         On Error Resume Next
         ' The value Shell returns is used as the process ID. The loop below polls until the exit
         ' code is no longer 259 and calls DoEvents each round so the forms keep repainting.
-        MyProcessHandle = OpenProcess(&H400, 0, MyHWND)
+        MyProcessHandle = OpenProcess(&H400, 0, MyProcessID)
         If Err.Number <> 0 Then
             MsgBox(My.Settings("ERR_RUN_APP_" & My.Application.UIL).ToString & ProgramName, vbCritical, )
         Else
@@ -1100,7 +1093,7 @@ ERR_PackingWOR:
     '''</summary>
     Public Sub CreateRaster(Optional ByVal TreeMap As Boolean = False)
         On Error Resume Next
-        Dim j, i As Short
+        Dim j As Short
         Dim raster_name As String = ""
         Dim raster_ext As String = ""
         Dim FullName As String
@@ -1227,31 +1220,31 @@ ERR_PackingWOR:
     '''</summary>
     Public Sub SetLayerInfo(ByVal Selectable As Boolean, ByVal Editable As Boolean)
         On Error Resume Next
-        Dim DecodeStringresult As String
-        Dim c1, c1_WinId, c1_WinNcols As Short
-        Dim CWinLayers As Integer
+        Dim sCommand As String
+        Dim c1, nLayer, nLayers As Short
+        Dim WinID As Integer
         Dim WinTypeArrL As WinType
         Dim WinCount As Short
         WinCount = MI.eval("NumWindows()")
         For c1 = 0 To WinCount - 1
             WinTypeArrL = MI.eval("WindowInfo(WindowID(" & CStr(c1 + 1) & ")," & WIN_INFO_TYPE & ")")
             If WinTypeArrL = WinType.WIN_MAPPER Then
-                CWinLayers = MI.eval("WindowID(" & CStr(c1 + 1) & ")")
-                c1_WinNcols = MI.eval("MapperInfo(" & CStr(CWinLayers) & ", " & MAPPER_INFO_LAYERS & ")")
+                WinID = MI.eval("WindowID(" & CStr(c1 + 1) & ")")
+                nLayers = MI.eval("MapperInfo(" & CStr(WinID) & ", " & MAPPER_INFO_LAYERS & ")")
                 ' The loop runs from 0 through the layer count, one pass more than there are
                 ' layers numbered from 1.
-                For c1_WinId = 0 To c1_WinNcols
-                    DecodeStringresult = "Set Map Window " & CWinLayers & " Layer " & c1_WinId
+                For nLayer = 0 To nLayers
+                    sCommand = "Set Map Window " & WinID & " Layer " & nLayer
                     ' True for a flag means that property is switched off. With both False the
                     ' statement has no clause.
                     If Editable = True Then
-                        DecodeStringresult = DecodeStringresult + " Editable Off"
+                        sCommand = sCommand + " Editable Off"
                     End If
                     If Selectable = True Then
-                        DecodeStringresult = DecodeStringresult + " Selectable Off"
+                        sCommand = sCommand + " Selectable Off"
                     End If
-                    MI.Do(DecodeStringresult)
-                Next c1_WinId
+                    MI.Do(sCommand)
+                Next nLayer
             End If
         Next c1
     End Sub
@@ -1292,10 +1285,8 @@ ERR_PackingWOR:
     '''<param name="sTable">Название таблицы</param>
     '''<param name="sPath">Путь приведения таблицы</param>
     Private Sub ChangeTableStructure(ByVal sTable As String, ByVal sPath As String)
-        Dim z As Integer
         Dim i As Integer
         Dim strIndex As String
-        Dim indexName As String
         On Error Resume Next
         For i = 0 To CInt(ARR_LAYERS_INFO.Length / 8 - 1)
             ' Acts only when row 6 was set by Apply_Change_Table_Structure or its Ident variant,
@@ -1427,8 +1418,7 @@ ERR_PackingWOR:
         Dim i, j As Short
         Dim sColumnType As String
         Dim Deleted As Boolean = False
-        Dim indexExpression As String = ""
-        Dim TreeFields As String = ""
+        Dim OrderFields As String = ""
         'StringBuilder, contain InstructionExpression
         Dim InstructionExpression As New System.Text.StringBuilder
 
@@ -1506,10 +1496,10 @@ ERR_PackingWOR:
             Next j
         Next i
         For i = 0 To grdFields.RowCount - 1
-            TreeFields = TreeFields + "," + Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase)
+            OrderFields = OrderFields + "," + Regex.Replace(grdFields(0, i).Value.ToString, "[^\w]", "_", RegexOptions.IgnoreCase)
         Next i
-        TreeFields = TreeFields.Substring(1)
-        InstructionExpression.AppendLine("Alter Table " & sTableName & " (Order " & TreeFields & ")")
+        OrderFields = OrderFields.Substring(1)
+        InstructionExpression.AppendLine("Alter Table " & sTableName & " (Order " & OrderFields & ")")
 
         For i = 0 To CInt(ARR_LAYERS_INFO.Length / 8 - 1)
             If sTableName = ARR_LAYERS_INFO(0, i) Then

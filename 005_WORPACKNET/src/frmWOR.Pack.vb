@@ -34,9 +34,9 @@ On Error GoTo ShowError
             End If
             ' Any file or subfolder at any depth under the target counts as existing content
             ' and triggers the confirmation.
-            Dim folders2 As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetDirectories(txtWorNew.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*")
-            Dim fso_files2 As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(txtWorNew.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
-            If folders2.Count > 0 Or fso_files2.Count > 0 Then
+            Dim existingFolders As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetDirectories(txtWorNew.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*")
+            Dim existingFiles As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(txtWorNew.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+            If existingFolders.Count > 0 Or existingFiles.Count > 0 Then
                 Dim q As Short = MsgBox(My.Settings.Item("MSG_FILES_EXISTS_" & My.Application.UIL).ToString, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical)
                 If q = vbNo Then
                     nStep = 1
@@ -374,7 +374,7 @@ On Error GoTo ShowError
             Dim i_type As String = "7z"
             Dim i_level As Short = 5
             Dim i_passwd As String = ""
-            Dim architectCMD As String = ""
+            Dim archiveCMD As String = ""
             Dim archFileName As String = ""
             If opt7z.Checked Then
                 i_type = "7z"
@@ -411,22 +411,22 @@ On Error GoTo ShowError
             ' chosen.
             If optSFX.Checked Then
                 archFileName = """" & My.Application.WOR_ARCHIVE_DIR & "\" & My.Application.WOR_NAME & ".exe" & """"
-                architectCMD = " -mx" & i_level & " -sfx7z.sfx a " & archFileName & " " & """" & My.Application.WOR_OUTPUT_DIR & "\*" & """"
+                archiveCMD = " -mx" & i_level & " -sfx7z.sfx a " & archFileName & " " & """" & My.Application.WOR_OUTPUT_DIR & "\*" & """"
             Else
                 ' Only the file extension carries the chosen type; no -t switch is passed.
                 ' Example command: -mx5 a "D:\out\city.7z" "C:\app\temp\*".
                 archFileName = """" & My.Application.WOR_ARCHIVE_DIR & "\" & My.Application.WOR_NAME & "." & i_type & """"
-                architectCMD = " -mx" & i_level & " a " & archFileName & " " & """" & My.Application.WOR_OUTPUT_DIR & "\*" & """"
+                archiveCMD = " -mx" & i_level & " a " & archFileName & " " & """" & My.Application.WOR_OUTPUT_DIR & "\*" & """"
             End If
             If chk7Z_SetPassword.Checked Then
                 ' A password shorter than 4 characters is dropped, and the archive is built
                 ' without -p.
                 If masktxt7Z_CheckPassword.TextLength >= 4 Then
                     i_passwd = masktxt7Z_CheckPassword.Text
-                    architectCMD = architectCMD & " -p" & Chr(34) & i_passwd & Chr(34)
+                    archiveCMD = archiveCMD & " -p" & Chr(34) & i_passwd & Chr(34)
                 End If
             End If
-            Call packager.RunProcess(My.Application.Info.DirectoryPath & "\7z\7z.exe" & architectCMD, True)
+            Call packager.RunProcess(My.Application.Info.DirectoryPath & "\7z\7z.exe" & archiveCMD, True)
             'Вставляем сюда очистку директории от Файлов и Папок
             If optArchPackage.Checked Then
                 Dim clear_files As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(My.Application.WOR_OUTPUT_DIR, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")

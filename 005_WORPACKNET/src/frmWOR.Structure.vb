@@ -284,17 +284,17 @@ L0:
         FileToSave.Dispose()
 
 
-        Dim objT43Exp As New IxroVan.IxroVan
+        Dim objExport As New IxroVan.IxroVan
         ' Only an exact lowercase ".xls" extension selects the spreadsheet export. Every other
         ' name is written as HTML.
         If FileIO.FileSystem.GetFileInfo(exportFileName).Extension = ".xls" Then
-            objT43Exp.XLSExport(exportFileName, "WOR_PACK_NET", lstLayers.SelectedItem.ToString, grdTableData)
+            objExport.XLSExport(exportFileName, "WOR_PACK_NET", lstLayers.SelectedItem.ToString, grdTableData)
         Else
-            objT43Exp.HTMLExport(exportFileName, "WOR_PACK_NET", lstLayers.SelectedItem.ToString, grdTableData)
+            objExport.HTMLExport(exportFileName, "WOR_PACK_NET", lstLayers.SelectedItem.ToString, grdTableData)
         End If
         ' The path is quoted so a name with spaces reaches explorer as one argument.
         packager.RunProcess("explorer.exe " & Chr(34) & exportFileName & Chr(34), False)
 
-        objT43Exp = Nothing
+        objExport = Nothing
     End Sub
 End Class
