@@ -208,7 +208,7 @@ Public Class frmBatch
             My.Application.WOR_FILE_TEXT = ""
             My.Application.WOR_INPUT_PATH = grid.Item(1, i).Value
             ' Folder name plus file name with dots changed to underscores. For "D:\out\" and
-            ' "C:\maps\city.wor" this gives "D:\out\city_wor", and 451 then gives
+            ' "C:\maps\city.wor" this gives "D:\out\city_wor", and WOR_OUTPUT_PATH is
             ' "D:\out\city_wor\city.wor". A later workspace with the same file name gets its row
             ' number as well ("D:\out\city_wor_3"), so it keeps its own folder. txtBatchPath must
             ' end with a backslash, which the browse button adds.
