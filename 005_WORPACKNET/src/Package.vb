@@ -1301,9 +1301,6 @@ ERR_PackingWOR:
                 LayerStructArr = ARR_LAYERS_INFO(7, i).ToString.Split(Chr(10))
                 MI.Do("Open Table " + Chr(34) + sPath + Chr(34) + " as REBUILD_TABLE")
                 For Each sLine As String In LayerStructArr
-                    If sLine.StartsWith(Chr(10)) Then
-                        sLine.Replace(Chr(10), " ")
-                    End If
                     ' The statements were built against the table's alias. They are redirected to
                     ' REBUILD_TABLE, so the table open under the alias is not altered.
                     strIndex = sLine.Replace(" " & sTable & " (", " REBUILD_TABLE (").Trim
